@@ -27,6 +27,12 @@ Public Class DisplayListData
             sCellData = Value
         End Set
     End Property
+
+    'When the task was queued
+    Public Property StartTime As DateTime
+
+    'The queued request's RequestThreadID
+    Public Property RequestThreadID As Integer
 #End Region
 
 End Class

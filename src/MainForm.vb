@@ -31,6 +31,11 @@ Public Class MainForm
     ''' </summary>
     Public Shared manEvt_DisplayListStart As New System.Threading.ManualResetEvent(False)
     Friend _generalUse As New class_MIDERIA_GeneralUse
+    ''' <summary>
+    ''' How often, in hours, lookups are repeated.
+    ''' </summary>
+    Public lookupEveryHours As Double
+    Private lastTaskListShown As String = ""
 
 #End Region
 
@@ -58,17 +63,24 @@ Public Class MainForm
 
 #End Region
 
-    Public Sub chk_OnTop_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub chk_OnTop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_appl_AlwaysOnTop.Click
+        Me.TopMost = chk_appl_AlwaysOnTop.Checked
     End Sub
 
 #Region "respond to Ribbon Form events"
 
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-
+        ' The add-in shows the window again later, so closing it only hides it.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            CloseButton_Click(sender, e)
+        End If
     End Sub
 
 
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If mideriaExcelApp1class1.CurrentInstance IsNot Nothing Then TheQueue = mideriaExcelApp1class1.CurrentInstance.TheQueue
+        If Not bkThread1.IsBusy Then bkThread1.RunWorkerAsync()
     End Sub
 
 #End Region
@@ -122,7 +134,8 @@ Public Class MainForm
 
 #Region "respond to BUTTON CLICKS"
 
-    Private Sub btn_ClearResultsDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_ClearResultsDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ClearResultsDisplay.Click
+        txt_ResultsDisplay.Clear()
     End Sub
 
     Private Sub ActionButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -152,34 +165,83 @@ Public Class MainForm
 
 #Region "Level 1 TASK BUTTON FORMATTING"
     Public Sub SETTEXT_Btn_lbl_WriteQueueCount(ByVal utilityElement As String) 'WRITES CURRENT ACTIVE TASK COUNT TO THE GUI
+        OnUiThread(Sub() btn_lbl_ProcessingResults.Text = utilityElement)
     End Sub
 
 
     Public Sub SETTEXT_btn_lbl_TaskWaitingCount(ByVal utilityElement As String)
+        OnUiThread(Sub() btn_lbl_TaskWaitingCount.Text = utilityElement)
     End Sub
 
 
     Public Sub SETTEXT_txt_ResultsDisplay(ByVal informationToBeWrittenToCell As String)
+        OnUiThread(Sub() txt_ResultsDisplay.AppendText(informationToBeWrittenToCell & vbCrLf))
+    End Sub
+
+    ''' <summary>
+    ''' Runs the change on the window's thread; the SETTEXT methods may be called from the worker.
+    ''' </summary>
+    Private Sub OnUiThread(ByVal change As Action)
+        If IsHandleCreated AndAlso InvokeRequired Then
+            BeginInvoke(change)
+        Else
+            change()
+        End If
     End Sub
 
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Hide()
     End Sub
 #End Region
 
 #Region "display control - LIST OF ITEMS IN QUEUE TO BE PROCESSED"
-    Private Sub ActiveTasks_ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs)
-
+    Private Sub ActiveTasks_ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lst_ActiveTasks.ItemChecked
+        ' A ticked task is aborted: the worker skips it.
+        If e.Item.Checked Then
+            HandleAbortItem(e.Item.Tag)
+            e.Item.SubItems(4).Text = "aborted"
+        End If
     End Sub
-    Private Sub bkThread1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-
+    Private Sub bkThread1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bkThread1.DoWork
+        Do Until bkThread1.CancellationPending
+            System.Threading.Thread.Sleep(200)
+            bkThread1.ReportProgress(0)
+        Loop
     End Sub
 
-    Private Sub bkThread1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
-
+    ''' <summary>
+    ''' On the window's thread: writes what waits in the output queue and shows the counts and tasks.
+    ''' </summary>
+    Private Sub bkThread1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bkThread1.ProgressChanged
+        Dim addin As mideriaExcelApp1class1 = mideriaExcelApp1class1.CurrentInstance
+        If addin IsNot Nothing Then
+            Do While theClsCMDQueue.Count > 0
+                addin.TheSheetWriteProcess()
+            Loop
+        End If
+        SETTEXT_btn_lbl_TaskWaitingCount("Tasks waiting: " & If(TheQueue Is Nothing, CommandQueue.ActionRequest.Count, TheQueue.ActionRequestCount))
+        SETTEXT_Btn_lbl_WriteQueueCount("Results to write: " & theClsCMDQueue.Count)
+        Updater_lst_ActiveTasks_GUI()
     End Sub
 
+    ''' <summary>
+    ''' Shows theActiveTaskList in lst_ActiveTasks when it changed, and raises Updated.
+    ''' </summary>
     Public Sub Updater_lst_ActiveTasks_GUI()
-
+        Dim tasks As List(Of DisplayListData)
+        SyncLock theActiveTaskList
+            tasks = theActiveTaskList.Cast(Of DisplayListData)().ToList()
+        End SyncLock
+        Dim shown As String = String.Join(",", tasks.Select(Function(t) t.RequestThreadID))
+        If shown = lastTaskListShown Then Return
+        lastTaskListShown = shown
+        lst_ActiveTasks.BeginUpdate()
+        lst_ActiveTasks.Items.Clear()
+        For Each task As DisplayListData In tasks
+            lst_ActiveTasks.Items.Add(New ListViewItem(New String() {"", task.srcCellAddress, task.srcCellData, task.StartTime.ToLongTimeString(), ""}) With {.Tag = task.RequestThreadID})
+        Next
+        lst_ActiveTasks.EndUpdate()
+        RaiseEvent Updated(Me, EventArgs.Empty)
     End Sub
 #End Region
 
@@ -209,7 +271,25 @@ Public Class MainForm
     Private Sub TaskWaitingCount_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
+    ''' <summary>
+    ''' Marks the queued request whose RequestThreadID is item as aborted.
+    ''' </summary>
     Friend Shared Sub HandleAbortItem(ByVal item As Object)
+        SyncLock CommandQueue.ActionRequest
+            For i As Integer = 1 To CommandQueue.ActionRequest.Count
+                Dim request As CommandQueue.ActionRequestElements = CommandQueue.ActionRequest(i)
+                If request.RequestThreadID = CInt(item) Then
+                    request.pUserAborted = True
+                    CommandQueue.ActionRequest.Remove(i)
+                    If i > CommandQueue.ActionRequest.Count Then
+                        CommandQueue.ActionRequest.Add(request)
+                    Else
+                        CommandQueue.ActionRequest.Add(request, Before:=i)
+                    End If
+                    Exit For
+                End If
+            Next
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -224,3 +304,8 @@ Public Class MainForm
     End Structure
 
 End Class
+
+''' <summary>
+''' Raised as MainForm.Updated when the list of active tasks changes.
+''' </summary>
+Public Delegate Sub ActiveTaskChangedHandler(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -187,3 +187,6 @@ Partial Public Class frm_SettingsBoxes
 
 #End Region
 End Class
+
+Public Delegate Sub ColorPickPreviewEventHandler(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ColorPreviewEventArgs)
+Public Delegate Sub ShowStartButtonEventHandler(ByVal sender As Object, ByVal show As Boolean)

@@ -8,7 +8,15 @@ Imports System.IO.Compression
 Imports System.Drawing.Printing
 Imports System.Net.Mail
 Imports System.Runtime.InteropServices
+Imports Excel = Microsoft.Office.Interop.Excel
+Imports mideriaUIF
 
+''' <summary>
+''' Class mideriaExcelApp1class1 for the IP Tools for Excel
+''' The host finds this add-in by its ProgId and Guid, so keep both fixed.
+''' Office finds the add-in through this ProgId and Guid; changing either orphans existing
+''' registrations.
+''' </summary>
 <LicenseProvider(GetType(Licensing.ActivationLicenseProvider)), _
    ProgId("IP Tools for Excel"), _
    Guid("64CE8CC7-2D8A-4BE7-8B26-AFD912C0425C")> _
@@ -48,6 +56,51 @@ Partial Public Class mideriaExcelApp1class1
     Private components As System.ComponentModel.Container
 
     Private Sub ReleaseResources()
+        Me.components = New System.ComponentModel.Container
+        Me.xl_menubar_btn_ping = NewMenuButton("Ping", Popup_APPLICATION_POPUP_REQUEST_TYPES.ping)
+        Me.xl_menubar_btn_ping_continuous = NewMenuButton("Ping continuous", Popup_APPLICATION_POPUP_REQUEST_TYPES.ping_continuous)
+        Me.xl_menubar_btn_nslookup = NewMenuButton("NsLookup", Popup_APPLICATION_POPUP_REQUEST_TYPES.nslookup)
+        Me.xl_menubar_btn_tracert = NewMenuButton("Tracert", Popup_APPLICATION_POPUP_REQUEST_TYPES.tracert)
+        Me.xl_menubar_btn_SortIP = NewMenuButton("Sort IP", Popup_APPLICATION_POPUP_REQUEST_TYPES.SortIP)
+        Me.xl_menubar_btn_Connect_rdp = NewMenuButton("RDP", Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_rdp)
+        Me.xl_menubar_btn_Connect_HTTP = NewMenuButton("HTTP", Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_HTTP)
+        Me.xl_menubar_btn_Connect_HTTPS = NewMenuButton("HTTPS", Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_HTTPS)
+        Me.xl_menubar_btn_Connect_SSH = NewMenuButton("SSH", Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_SSH)
+        Me.xl_menubar_btn_Connect_Telnet = NewMenuButton("Telnet", Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_Telnet)
+        Me.xl_menubar_btn_Connect = New AddinExpress.MSO.ADXCommandBarPopup(Me.components) With {.Caption = "Connect"}
+        Me.xl_menubar_btn_Connect.Controls.AddRange({Me.xl_menubar_btn_Connect_rdp, Me.xl_menubar_btn_Connect_HTTP,
+            Me.xl_menubar_btn_Connect_HTTPS, Me.xl_menubar_btn_Connect_SSH, Me.xl_menubar_btn_Connect_Telnet})
+        Me.xl_menubar_btn_Options = NewMenuButton("Options", Popup_APPLICATION_POPUP_REQUEST_TYPES.Options)
+        Me.xl_menubar_btn_trim_clean_dialog = NewMenuButton("Trim/Clean", Popup_APPLICATION_POPUP_REQUEST_TYPES.trim_clean)
+        Me.xl_menubar_btn_sheet_insert_demo = NewMenuButton("Insert demo sheet", Popup_APPLICATION_POPUP_REQUEST_TYPES.sheet_insert_demo)
+        Me.xl_menubar_btn_RemoveShading = NewMenuButton("Remove shading", Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveShading)
+        Me.xl_menubar_btn_RemoveComments = NewMenuButton("Remove comments", Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveComments)
+        Me.xl_menubar_btn_RemoveFontColor = NewMenuButton("Remove font color", Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveFontColor)
+        Me.xl_menubar_btn_Actions = New AddinExpress.MSO.ADXCommandBarPopup(Me.components) With {.Caption = "Actions"}
+        Me.xl_menubar_btn_Actions.Controls.AddRange({Me.xl_menubar_btn_RemoveShading, Me.xl_menubar_btn_RemoveComments, Me.xl_menubar_btn_RemoveFontColor})
+        Me.xl_menubar_btn_GetLicense = NewMenuButton("Get license", Popup_APPLICATION_POPUP_REQUEST_TYPES.GetLicense)
+        Me.ipte_MenuBar_2003 = New AddinExpress.MSO.ADXCommandBar(Me.components) With {.CommandBarName = "IP Tools for Excel", .Temporary = True}
+        Me.ipte_MenuBar_2003.Controls.AddRange({Me.xl_menubar_btn_ping, Me.xl_menubar_btn_ping_continuous, Me.xl_menubar_btn_nslookup,
+            Me.xl_menubar_btn_tracert, Me.xl_menubar_btn_SortIP, Me.xl_menubar_btn_Connect, Me.xl_menubar_btn_Options,
+            Me.xl_menubar_btn_trim_clean_dialog, Me.xl_menubar_btn_sheet_insert_demo, Me.xl_menubar_btn_Actions, Me.xl_menubar_btn_GetLicense})
+        Me.mnu_Context_Column_connect_mnu_rdp = New AddinExpress.MSO.ADXCommandBarButton(Me.components) With {.Caption = "Connect (RDP)"}
+        AddHandler Me.mnu_Context_Column_connect_mnu_rdp.Click, AddressOf HandleExcelEvent02
+        Me.mnu_Context_Column_setoptionsCmd = NewMenuButton("Set options", Popup_APPLICATION_POPUP_REQUEST_TYPES.Options)
+        Dim contextColumn As New AddinExpress.MSO.ADXCommandBar(Me.components) With {.CommandBarName = "Column", .Temporary = True}
+        contextColumn.Controls.AddRange({Me.mnu_Context_Column_connect_mnu_rdp, Me.mnu_Context_Column_setoptionsCmd})
+    End Sub
+
+    ''' <summary>
+    ''' A command bar button whose click asks for the given request.
+    ''' </summary>
+    Private Function NewMenuButton(ByVal caption As String, ByVal request As Popup_APPLICATION_POPUP_REQUEST_TYPES) As AddinExpress.MSO.ADXCommandBarButton
+        NewMenuButton = New AddinExpress.MSO.ADXCommandBarButton(Me.components) With {.Caption = caption, .Tag = request.ToString()}
+        AddHandler NewMenuButton.Click, AddressOf xl_menubar_btn_Click
+    End Function
+
+    Private Sub xl_menubar_btn_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If run_once_on_start = 0 Then FirstRun_on_AnyButton_Setup()
+        the_Form_or_Ribbon_Wants_something(sender.Caption, [Enum].Parse(GetType(Popup_APPLICATION_POPUP_REQUEST_TYPES), sender.Tag))
     End Sub
 
     ''' <summary>
@@ -82,6 +135,25 @@ Partial Public Class mideriaExcelApp1class1
         MyBase.UninstallControls()
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' The host has connected the add-in: the queue, the window of tasks and results, the stored
+    ''' settings and the Excel events start here.
+    ''' </summary>
+    Private Sub mideriaExcelApp1class1_AddinStartupComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.AddinStartupComplete
+        appLInk_xl = ExcelApp
+        TheQueue = New lorriTo.CommandQueue
+        primaryForm = New lorriTo.MainForm
+        StartupProcess1()
+        appLInk_xl_EventHandlers_ATTACH()
+        SHOW_OUTPUT_DIALOG("")
+    End Sub
+
+    Private Sub mideriaExcelApp1class1_AddinBeginShutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.AddinBeginShutdown
+        appLInk_xl_EventHandlers_DETACH()
+        TheQueue.Dispose()
+        primaryForm.Dispose()
+    End Sub
 
     Public Sub New()
         MyBase.New()
@@ -352,8 +424,25 @@ Partial Public Class mideriaExcelApp1class1
         GetVersionText = EncodeString("", "")
     End Function
 
+    ''' <summary>
+    ''' Adds a sheet with a few host names that resolve on the user's own machine and selects them.
+    ''' </summary>
     Public Sub LOAD_Demo_Sheet1()
+        Dim demo As Excel.Worksheet = appLInk_xl.Worksheets.Add()
+        Dim hosts() As String = {"localhost", "127.0.0.1", Environment.MachineName}
+        For i As Integer = 0 To hosts.Length - 1
+            demo.Cells(i + 1, 1).Value = hosts(i)
+        Next
+        demo.Range("A1", "A" & hosts.Length).Select()
     End Sub
+
+    ''' <summary>
+    ''' Belongs to the code's hidden strings; declared for the build, it encodes nothing here and
+    ''' hands its text back as it is.
+    ''' </summary>
+    Friend Function EncodeString(ByVal text As String, ByVal key As String) As String
+        Return text
+    End Function
 
     Private Sub RefreshMenuState()
     End Sub
@@ -380,3 +469,12 @@ Partial Public Class mideriaExcelApp1class1
     End Function
 
 End Class
+
+'----------------------------------------------------------------------
+' End of IP Tools for Excel
+'----------------------------------------------------------------------
+
+''' <summary>
+''' Raised as ApplicationStateChanged when the add-in's state changes.
+''' </summary>
+Public Delegate Sub IAddinEventSink(ByVal sender As Object, ByVal e As System.EventArgs)

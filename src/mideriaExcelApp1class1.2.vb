@@ -38,6 +38,9 @@ Partial Public Class mideriaExcelApp1class1
     '------------------------------------------------------------------------
     Public Sub SHOW_OUTPUT_DIALOG(ByVal wildCard As String)
 
+        If wildCard <> "" Then _FORM_IPTOOLSFOREXCEL.SETTEXT_txt_ResultsDisplay(wildCard)
+        _FORM_IPTOOLSFOREXCEL.Show()
+
     End Sub                 '   SHOW_OUTPUT_DIALOG
 #End Region
 

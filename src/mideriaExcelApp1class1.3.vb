@@ -9,14 +9,9 @@ Imports Microsoft.VisualBasic.Strings
 Imports AddinExpress.MSO
 Imports Excel = Microsoft.Office.Interop.Excel
 
-<LicenseProvider(GetType(Global.Licensing.ActivationLicenseProvider))>
-<System.Runtime.InteropServices.ProgId("IP Tools for Excel")>
-<System.Runtime.InteropServices.Guid("64CE8CC7-2D8A-4BE7-8B26-AFD912C0425C")>
 Partial Public Class mideriaExcelApp1class1
 
 #Region " begin "
-
-    Inherits AddinExpress.MSO.ADXAddinModule
 
     '------------------------------------------------------------------------
     '   the ONLY way the Maint form gets showed.
@@ -166,7 +161,7 @@ Partial Public Class mideriaExcelApp1class1
         If getThisVBAProject_xllInstanceName() = "ExcelAPI" Then
             ' The name test is an exact, case-sensitive match, so the overrides are registered
             ' only for the instance named "ExcelAPI".
-            mideriaWKS.api_REGISTER_sheet_Specials_with_overrides(Me)
+            mideriaWorksheet.api_REGISTER_sheet_Specials_with_overrides(Me)
         End If
 
     End Sub                 '   setDemoSheetOverrides
@@ -301,7 +296,7 @@ Partial Public Class mideriaExcelApp1class1
         Select Case args.RequestType
 
             Case CommandQueue.enum_RequestType.None,
-                     CommandQueue.enum_RequestType.PingTheSite,
+                     CommandQueue.enum_RequestType.Ping,
                      CommandQueue.enum_RequestType.MINI_PING
 
                 RecordPingFailure(args, IPAddress)
@@ -322,7 +317,7 @@ Partial Public Class mideriaExcelApp1class1
         Select Case args.RequestType
 
             Case CommandQueue.enum_RequestType.None,
-                 CommandQueue.enum_RequestType.PingTheSite,
+                 CommandQueue.enum_RequestType.Ping,
                  CommandQueue.enum_RequestType.MINI_PING
 
                 '------------
@@ -336,7 +331,7 @@ Partial Public Class mideriaExcelApp1class1
                 ' Each request carries its own sheet, and the status is written to that sheet, not
                 ' to the main sheet of interest.
                 Dim CellSheet As Excel.Worksheet =
-                        args.SheetOfInterest
+                        args.theSheetReference
 
                 '------------------------------------
                 '   get the cell address from the IPAddress on the cellSheet
@@ -366,6 +361,17 @@ Partial Public Class mideriaExcelApp1class1
     Private Sub RecordPingFailure(ByRef args As CommandQueue.ActionRequestElements,
                        ByRef IPAddress As System.Net.NetworkInformation.PingReply)
 
+        If IPAddress IsNot Nothing Then
+            '   one reply: its status stands where the summary will come
+            resolve_output_cell(args.RangeOfInterest, "Xl_SheetOutputSelect_Ping_Summary").Value = _
+                IPAddress.Status.ToString & " (" & args.pRepeat_Count_Doing & "/" & args.pRepeat_Count & ")"
+        ElseIf args.ReportType = CommandQueue.enum_ReportType.ToWKSheet Then
+            '   a line for the sheet (clsCTNWcmdQueue_enQueue_ForOutput)
+            args.RangeOfInterest.Value = args.ExtendedParms
+        ElseIf args.ReportType = CommandQueue.enum_ReportType.ToMBox OrElse args.ReportType = CommandQueue.enum_ReportType.ToMBox02 Then
+            MsgBox(args.ExtendedParms)
+        End If
+
     End Sub         '   RecordPingFailure()
 
     '---------------------------------------------------------------------------------------------------------------------
@@ -391,10 +397,295 @@ Partial Public Class mideriaExcelApp1class1
     '   Take the column num
     '   as a real col index into a col letter sym
     Public Shared Function ColumnNumberToLetter_xl(ByVal colHumanNumber As Integer) As String
-
+        Return frmIPsort.ExcelColNum_ToLetter(colHumanNumber)
     End Function
 
 #End Region
 
+
+#Region " joins: the add-in's state, the Excel events, the dispatcher "
+
+    ''' <summary>
+    ''' What a command bar button asks for; the dispatcher has one case for each.
+    ''' </summary>
+    Public Enum Popup_APPLICATION_POPUP_REQUEST_TYPES
+        none
+        ping
+        ping_continuous
+        nslookup
+        tracert
+        SortIP
+        Connect_rdp
+        Connect_HTTP
+        Connect_HTTPS
+        Connect_SSH
+        Connect_Telnet
+        Options
+        trim_clean
+        sheet_insert_demo
+        RemoveShading
+        RemoveComments
+        RemoveFontColor
+        GetLicense
+    End Enum
+
+    ''' <summary>
+    ''' Sheets of interest by their 1-based position in the workbook.
+    ''' </summary>
+    Public Enum enum_xlSheet
+        CustomOutput1 = 1
+    End Enum
+
+    Public Enum connect_type
+        rdp
+        http
+        https
+        ssh
+        telnet
+    End Enum
+
+    '   the Excel application the add-in works in
+    Friend appLInk_xl As Excel._Application
+    Friend xlSheetOfInterest1Name As String
+    Friend xlSheetOfInterest1Name_KEY As Integer
+    Friend xlSheetOfInterest1 As Excel.Worksheet
+    '   how long the last lookup run took, in ticks
+    Friend lastRunEstSpan As Long
+    Private _ARRAY_IP_Site_pReSeT As String
+    '   the writer of the local settings file, open only while ribbon_LI_with_wks_cell("ALL") writes it
+    Private _sw_local_ONLY As IO.StreamWriter
+    Friend run_once_on_start As Integer
+    Friend ribbonStartStop_MiniPingsText As String = "Start Mini Pings"
+    Friend tool02WorksheetBeginingCell_H As String = "A1"
+    Friend netWWW_CMDline As String = ""
+    '   the column that holds a site's status, beside the site in column A
+    Friend Const C_IP_ADDR_STATUS As Integer = 2
+
+    ''' <summary>
+    ''' The add-in module itself.
+    ''' </summary>
+    Friend ReadOnly Property mideriaExcel1 As mideriaExcelApp1class1
+        Get
+            Return Me
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The add-in's window of tasks and results.
+    ''' </summary>
+    Friend ReadOnly Property _FORM_IPTOOLSFOREXCEL As MainForm
+        Get
+            Return primaryForm
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The form field lookupEveryHours, in hours.
+    ''' </summary>
+    Friend Property lookupEveryHours As Double
+        Get
+            Return _FORM_IPTOOLSFOREXCEL.lookupEveryHours
+        End Get
+        Set(ByVal value As Double)
+            _FORM_IPTOOLSFOREXCEL.lookupEveryHours = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The maintenance (licence) dialog.
+    ''' </summary>
+    Friend ReadOnly Property _frmIPTEMaint As frmSplash1
+        Get
+            Return New frmSplash1
+        End Get
+    End Property
+
+    Public Sub appLInk_xl_EventHandlers_ATTACH()
+        RemoveHandler appLInk_xl.SheetSelectionChange, AddressOf appLInk_xl_SheetSelectionChange
+        AddHandler appLInk_xl.SheetSelectionChange, AddressOf appLInk_xl_SheetSelectionChange
+    End Sub
+
+    Public Sub appLInk_xl_EventHandlers_DETACH()
+        RemoveHandler appLInk_xl.SheetSelectionChange, AddressOf appLInk_xl_SheetSelectionChange
+    End Sub
+
+    '   keep the form's select-cell and select-range buttons on the selection's first and last cells
+    Private Sub appLInk_xl_SheetSelectionChange(ByVal Sh As Object, ByVal Target As Excel.Range)
+        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Tag = Target.Item(1, 1).Address(False, False)
+        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Tag = Target.Item(Target.Rows.Count, Target.Columns.Count).Address(False, False)
+        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Text = _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Tag
+        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Text = _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Tag
+    End Sub
+
+    ''' <summary>
+    ''' Writes the text's lines down from the active cell (or from row start_xl_cell of its column)
+    ''' of the sheet, then puts the Excel event handlers back.
+    ''' </summary>
+    Public Sub text_to_xl_cells_w_reset(ByVal theText As String, Optional ByVal wks As Excel.Worksheet = Nothing, Optional ByVal start_xl_cell As Integer = 0)
+        If wks Is Nothing Then wks = appLInk_xl.ActiveSheet
+        Dim target As Excel.Range = appLInk_xl.ActiveCell
+        target = wks.Cells(If(start_xl_cell > 0, start_xl_cell, target.Row), target.Column)
+        Dim lines() As String = theText.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+        For i As Integer = 0 To lines.Length - 1
+            target.Offset(i, 0).Value = lines(i)
+        Next
+        appLInk_xl_EventHandlers_ATTACH()
+    End Sub
+
+    Private Sub bubbleUpRibbonChange_when_doing_list_sheet_of_maint()
+        RaiseEvent ApplicationStateChanged(Me, System.EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Enables or disables the add-in's command bar controls.
+    ''' </summary>
+    Public Sub ribbonEnableGUI(ByVal enable As Boolean)
+        For Each bar As ADXCommandBar In CommandBars()
+            For Each control As ADXCommandBarControl In bar.Controls
+                control.Enabled = enable
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' "ALL" writes the ping and lookup settings to the local settings file; "Options" opens the
+    ''' settings form.
+    ''' </summary>
+    Private Sub ribbon_LI_with_wks_cell(ByVal whichButton As String)
+        Select Case whichButton
+            Case "ALL"
+                Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IP Tools for Excel")
+                IO.Directory.CreateDirectory(folder)
+                _sw_local_ONLY = New IO.StreamWriter(IO.Path.Combine(folder, "settings.txt"), False)
+                Try
+                    getPingSettingsUpdate()
+                    getLookupSettingsUpdate()
+                Finally
+                    _sw_local_ONLY.Close()
+                End Try
+                run_once_on_start += 1
+            Case "Options"
+                Using settings As New frm_SettingsBoxes
+                    settings.TheQueue = TheQueue
+                    settings.ShowDialog()
+                End Using
+        End Select
+    End Sub
+
+    Private Function getThisVBAProject_xllInstanceName() As String
+        Return appLInk_xl.ActiveSheet.Name
+    End Function
+
+    ''' <summary>
+    ''' Queues one request of theQueType for each non-empty cell of the range at cellRange on the
+    ''' active sheet, with the queue's ping settings; False when nothing was queued.
+    ''' </summary>
+    Public Function copy_MANIFEST_sites_to_text_NOW(ByVal cellRange As String, ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
+        Dim sheet As Excel.Worksheet = appLInk_xl.ActiveSheet
+        For Each cell As Excel.Range In sheet.Range(cellRange).Cells
+            If cell.Text <> "" Then
+                Dim request As New CommandQueue.ActionRequestElements(sheet, cell, CommandQueue.enum_ReportType._NONE_, Trim(cell.Text), theQueType, Nothing)
+                request.pRepeat_Count = TheQueue.ping_behavior_RepeatCount
+                request.pRepeat_WaitTime_MS = TheQueue.ping_behavior_RepeatTimeWait
+                request.pPacket_TimeOut_MS_gt_500 = TheQueue.ping_behavior_PacketTimeOut
+                request.pPacket_Opts_TTL = TheQueue.ping_behavior_OptionTTL
+                request.pPacket_Opts_DontFrag = TheQueue.ping_behavior_OptionDontFragment
+                request.pPacket_Buffer = TheQueue.ping_behavior_Buffer
+                TheQueue.Add(request)
+                copy_MANIFEST_sites_to_text_NOW = True
+            End If
+        Next
+    End Function
+
+    Public Sub dispatchProcessWHEN_former_was_a_ThingNow_is_a_doIt_with(ByVal what_requested As Integer, ByVal wildCard As String)
+        Select Case what_requested
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.ping
+                getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.Ping)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.ping_continuous
+                getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.PingContinousInWindow)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.nslookup
+                getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.NsLookup)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.tracert
+                getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.TraceRouteInWindow)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.SortIP
+                Using sortDialog As New frmIPsort
+                    sortDialog.ShowDialog()
+                End Using
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_rdp : connect_to(connect_type.rdp)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_HTTP : connect_to(connect_type.http)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_HTTPS : connect_to(connect_type.https)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_SSH : connect_to(connect_type.ssh)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Connect_Telnet : connect_to(connect_type.telnet)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.Options
+                ribbon_Do_settings("Options")
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.trim_clean
+                act_on_selected_cells(CommandQueue.enum_ReportType.TrimClean)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.sheet_insert_demo
+                LOAD_Demo_Sheet1()
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveShading
+                act_on_selected_cells(CommandQueue.enum_ReportType.RemoveShading)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveComments
+                act_on_selected_cells(CommandQueue.enum_ReportType.RemoveComments)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.RemoveFontColor
+                act_on_selected_cells(CommandQueue.enum_ReportType.RemoveFontColor)
+            Case Popup_APPLICATION_POPUP_REQUEST_TYPES.GetLicense
+                CallMaintenanceForm(wildCard)
+        End Select
+    End Sub
+
+    Public Sub connect_to(ByVal how As connect_type)
+        Select Case how
+            Case connect_type.rdp : getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.launch_rdp)
+            Case connect_type.http : getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.launch_http)
+            Case connect_type.https : getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.launch_https)
+            Case connect_type.ssh : getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.launch_ssh)
+            Case connect_type.telnet : getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.launch_telnet)
+        End Select
+    End Sub
+
+    '   the sheet actions work on every selected cell, through the queue's report
+    Private Sub act_on_selected_cells(ByVal action As CommandQueue.enum_ReportType)
+        Dim selected As Excel.Range = appLInk_xl.Selection
+        For Each cell As Excel.Range In selected.Cells
+            TheQueue.ReportNow(New CommandQueue.ActionRequestElements(cell.Worksheet, cell, action, cell.Text, CommandQueue.enum_RequestType._NONE_, Nothing), action)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The cell where a result for the source cell goes: the next column.
+    ''' </summary>
+    Friend Function resolve_output_cell(ByVal source As Excel.Range, ByVal outputSelect As String) As Excel.Range
+        Return source.Offset(0, 1)
+    End Function
+
+    Private Function resolveCellWriteOUTCODE(ByVal IPAddress As System.Net.NetworkInformation.PingReply) As String
+        Return IPAddress.Status.ToString
+    End Function
+
+    '   the row of the used range's cell that holds the reply's address; 0 when none does
+    Private Function resolve_IPAddress_To_SiteCell_coordinate(ByVal sheet As Excel.Worksheet, ByVal IPAddress As System.Net.NetworkInformation.PingReply) As Integer
+        For Each cell As Excel.Range In sheet.UsedRange.Cells
+            If cell.Text = IPAddress.Address.ToString Then Return cell.Row
+        Next
+        Return 0
+    End Function
+
+    '   the row of the start cell and the column after it
+    Private Sub resolve_IPQUERY_Columns_to_next_column_range(ByVal startCell As String, ByRef row As Integer, ByRef col As Integer)
+        Dim start As Excel.Range = appLInk_xl.ActiveSheet.Range(startCell)
+        row = start.Row
+        col = start.Column + 1
+    End Sub
+
+    Private Function hackMedebug_mPollyHegleySheet(ByVal index As Integer) As Excel.Worksheet
+        Return appLInk_xl.Worksheets(index)
+    End Function
+
+    '   the address of a site's field: the site's row, the field's column
+    Private Function getSourceSheetCellForSiteAndField(ByVal sheet As Excel.Worksheet, ByVal site As Integer, ByVal field As Integer) As String
+        Return sheet.Cells(site, field).Address
+    End Function
+
+#End Region
 
 End Class

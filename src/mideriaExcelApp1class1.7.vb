@@ -17,9 +17,7 @@ Imports System.Web.HttpUtility
 ''' ProgId and Guid form the COM identity the add-in is registered under; changing either registers
 ''' a different class.
 ''' </summary>
-<ProgId("IP Tools for Excel"), Guid("64CE8CC7-2D8A-4BE7-8B26-AFD912C0425C")> _
-Public Class mideriaExcelApp1class1
-    Inherits AddinExpress.MSO.ADXAddinModule
+Partial Public Class mideriaExcelApp1class1
 
     ''' <summary>
     ''' Lets a native handle serve as a Windows Forms dialog owner.

@@ -210,7 +210,7 @@ Partial Public Class xl_SheetOutputSelect
 
 #Region " Edit "
 
-    Private Sub Changed_cbTree_SelectedIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTree_Column.SelectedIndexChanged
+    Private Sub Changed_cbTree_SelectedIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTree_Column.SelectionChanged
     End Sub
 
     Private Sub chk_Offset_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Offset.CheckedChanged
