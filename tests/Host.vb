@@ -42,11 +42,11 @@ Public Class Host
         Return True
     End Function
 
-    ''' <summary>Closes the next modal dialog of type T as soon as it shows, with the given result.</summary>
+    ''' <summary>Closes the next modal dialog of type T as soon as it shows, after onShown has seen it.</summary>
     Public Shared Sub CloseNextDialog(Of T As Form)(Optional onShown As Action(Of T) = Nothing)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
                                    If f Is Nothing Then Return
                                    timer.Stop()
                                    timer.Dispose()
