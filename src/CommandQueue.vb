@@ -167,12 +167,18 @@ Public Class CommandQueue : Implements IDisposable
   ''' </summary>
   Shared setGiveupOnTimeoutsValue As Integer = 3
   Shared setGiveupOnTimeouts As Boolean = True
-  Public WriteOnly Property ping_GiveUpOnTimeouts_Value() As Integer
+  Public Property ping_GiveUpOnTimeouts_Value() As Integer
+    Get
+      Return setGiveupOnTimeoutsValue
+    End Get
     Set(value As Integer)
       setGiveupOnTimeoutsValue = value
     End Set
   End Property
-  Public WriteOnly Property ping_GiveUpOnTimeouts_checked As Boolean
+  Public Property ping_GiveUpOnTimeouts_checked As Boolean
+    Get
+      Return setGiveupOnTimeouts
+    End Get
     Set(FeedIT As Boolean)
       setGiveupOnTimeouts = FeedIT
     End Set

@@ -8,6 +8,7 @@ Imports System.Configuration
 ''' registers settings by property name. Renaming one without the other fails at run time.
 ''' </summary>
 <Global.System.ComponentModel.LicenseProvider(GetType(Global.Licensing.ActivationLicenseProvider))> _
+<Global.System.Configuration.SettingsProvider(GetType(SettingsKeyProvider))> _
 Public Class Settings_xl_SheetOutputSelect
     Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -23,6 +24,13 @@ Public Class Settings_xl_SheetOutputSelect
     Sub initializeME(ByVal cp As Object, ByVal csT As Object, ByVal csV As Object, ByVal ops As Object, ByVal rowV As Object, ByVal colV As Object, ByVal fall As Object)
 
         ''Don't place any calculations in this sub unless they are all just driven by the startup of excel or setting save/retrieve
+        _ColorPicked = CType(cp, Global.System.Drawing.Color)
+        _ColumnSelectedText = CType(csT, String)
+        _ColumnSelectedValue = CType(csV, Integer)
+        _OffsetChecked = CType(ops, Boolean)
+        _OffsetRowValue = CType(rowV, Integer)
+        _OffsetColValue = CType(colV, Integer)
+        _EntireRowChecked = CType(fall, Boolean)
     End Sub
 
     Public Property SettingsKey() As String
@@ -31,7 +39,9 @@ Public Class Settings_xl_SheetOutputSelect
 
         End Get
         Set(ByVal value As String)
-
+            settingsKeyValue = value
+            MyBase.SettingsKey = value
+            Me.Context("SettingsKey") = value
         End Set
     End Property
 
@@ -133,8 +143,59 @@ Public Class Settings_xl_SheetOutputSelect
 
     Public Sub AddGetMySetting(ByVal settingNAME As String, ByRef settingVariable As Object, Optional ByVal AddIfNotThere As Boolean = True, Optional ByVal ExistingIsGood As Boolean = False)
 
+        ' A setting that is not there is added, user scoped and stored like the others, when asked.
+        If Me.Properties(settingNAME) Is Nothing Then
+            If Not AddIfNotThere Then Exit Sub
+            Dim setting As New SettingsProperty(Me.Properties("_ColumnSelectedText")) With {.Name = settingNAME, .DefaultValue = Nothing,
+                .PropertyType = If(settingVariable Is Nothing, GetType(String), settingVariable.GetType())}
+            Me.Properties.Add(setting)
+        End If
 
+        ' An existing stored value is read into the variable when it is good; otherwise the
+        ' variable's value is stored.
+        If ExistingIsGood AndAlso Me(settingNAME) IsNot Nothing Then
+            settingVariable = Me(settingNAME)
+        Else
+            Me(settingNAME) = settingVariable
+        End If
 
+    End Sub
+
+End Class
+
+''' <summary>
+''' Stores each settings group's values under its SettingsKey, per user, with SaveSetting (app
+''' cpm_garnolor, section "group.key"), so instances with different keys keep their own values.
+''' </summary>
+Public Class SettingsKeyProvider
+    Inherits SettingsProvider
+
+    Public Overrides Property ApplicationName As String = "cpm_garnolor"
+
+    Public Overrides Sub Initialize(ByVal name As String, ByVal config As Specialized.NameValueCollection)
+        MyBase.Initialize(If(name, "SettingsKeyProvider"), config)
+    End Sub
+
+    Private Shared Function Section(ByVal context As SettingsContext) As String
+        Return CStr(context("GroupName")) & "." & CStr(context("SettingsKey"))
+    End Function
+
+    Public Overrides Function GetPropertyValues(ByVal context As SettingsContext, ByVal collection As SettingsPropertyCollection) As SettingsPropertyValueCollection
+        Dim values As New SettingsPropertyValueCollection
+        For Each setting As SettingsProperty In collection
+            Dim value As New SettingsPropertyValue(setting)
+            Dim stored As String = GetSetting(ApplicationName, Section(context), setting.Name, Nothing)
+            If stored IsNot Nothing Then value.SerializedValue = stored
+            value.IsDirty = False
+            values.Add(value)
+        Next
+        Return values
+    End Function
+
+    Public Overrides Sub SetPropertyValues(ByVal context As SettingsContext, ByVal collection As SettingsPropertyValueCollection)
+        For Each value As SettingsPropertyValue In collection
+            SaveSetting(ApplicationName, Section(context), value.Name, If(CStr(value.SerializedValue), ""))
+        Next
     End Sub
 
 End Class

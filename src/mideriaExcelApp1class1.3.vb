@@ -652,10 +652,16 @@ Partial Public Class mideriaExcelApp1class1
     End Sub
 
     ''' <summary>
-    ''' The cell where a result for the source cell goes: the next column.
+    ''' The cell where a result for the source cell goes, as the output select saved under that name
+    ''' says: in its column and/or at its offsets; the next column when it names neither.
     ''' </summary>
     Friend Function resolve_output_cell(ByVal source As Excel.Range, ByVal outputSelect As String) As Excel.Range
-        Return source.Offset(0, 1)
+        Dim place As New Settings_xl_SheetOutputSelect With {.SettingsKey = outputSelect}
+        If place._ColumnSelectedValue <= 0 AndAlso Not place._OffsetChecked Then Return source.Offset(0, 1)
+        Dim target As Excel.Range = source
+        If place._ColumnSelectedValue > 0 Then target = source.Worksheet.Cells(source.Row, place._ColumnSelectedValue)
+        If place._OffsetChecked Then target = target.Offset(place._OffsetRowValue, place._OffsetColValue)
+        Return target
     End Function
 
     Private Function resolveCellWriteOUTCODE(ByVal IPAddress As System.Net.NetworkInformation.PingReply) As String

@@ -27,20 +27,30 @@ Partial Public Class xl_ColumnPickerCombo
     End Property
     Public Property a_ColumnSelectedText() As String
         Get
-            Return ""
+            Return ColText
         End Get
         Set(ByVal value As String)
-
+            SelectColumn(listOfExcelColumns.FirstOrDefault(Function(c) c.ColumnLetter = value))
         End Set
     End Property
 
     Public Property a_ColumnSelectedValue() As Integer
         Get
-            Return 0
+            Return ColVal
         End Get
         Set(ByVal value As Integer)
+            SelectColumn(listOfExcelColumns.FirstOrDefault(Function(c) c.ColumnNumber = value))
         End Set
     End Property
+
+    ''' <summary>
+    ''' Shows the column as the choice; Nothing clears the choice.
+    ''' </summary>
+    Private Sub SelectColumn(ByVal column As theExcelColumn)
+        cbTree_Column.SelectedNode = cbTree_Column.Nodes.Cast(Of Node)().FirstOrDefault(Function(n) n.Tag Is column)
+        ColText = If(column Is Nothing, "", column.ColumnLetter)
+        ColVal = If(column Is Nothing, -1, column.ColumnNumber)
+    End Sub
 
     Private Sub xl_ColumnPickerCombo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -52,8 +62,19 @@ Partial Public Class xl_ColumnPickerCombo
     Dim mColumnText As String
     Dim mosIsEmpty As Boolean = False
     Private Sub ColumnpickerNew_PopupClose(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cbTree_Column.PopupClose
+        ' The user chose a column from the list.
+        If cbTree_Column.SelectedNode Is Nothing Then Exit Sub
+        SelectColumn(CType(cbTree_Column.SelectedNode.Tag, theExcelColumn))
+        OnSelectionChanged(System.EventArgs.Empty)
     End Sub
     Private Sub SetupExcelColumns(ByVal IntColumns As Integer)
+        listOfExcelColumns = New BindingList(Of theExcelColumn)
+        cbTree_Column.Nodes.Clear()
+        For i As Integer = 1 To IntColumns
+            Dim column As New theExcelColumn(ColumnNumberToLetter_xl(i), i)
+            listOfExcelColumns.Add(column)
+            cbTree_Column.Nodes.Add(New Node(column.ColumnLetter) With {.Tag = column})
+        Next
     End Sub
 
     Public Shared Function ColumnNumberToLetter_xl(ByVal icol As Integer) As String

@@ -34,39 +34,61 @@ Partial Class xl_SheetOutputSelect
         '
         'lbl_Label
         '
+        Me.lbl_Label.Location = New System.Drawing.Point(0, 18)
         Me.lbl_Label.Name = "lbl_Label"
+        Me.lbl_Label.Size = New System.Drawing.Size(150, 20)
         '
         'cbTree_Column
         '
+        Me.cbTree_Column.Location = New System.Drawing.Point(150, 0)
         Me.cbTree_Column.Name = "cbTree_Column"
+        Me.cbTree_Column.Size = New System.Drawing.Size(120, 40)
         '
         'chk_Offset
         '
+        Me.chk_Offset.Location = New System.Drawing.Point(280, 0)
         Me.chk_Offset.Name = "chk_Offset"
+        Me.chk_Offset.Size = New System.Drawing.Size(190, 20)
+        Me.chk_Offset.Text = "Offset from the selected cell"
         '
         'lbl_Column
         '
+        Me.lbl_Column.Location = New System.Drawing.Point(372, 22)
         Me.lbl_Column.Name = "lbl_Column"
+        Me.lbl_Column.Size = New System.Drawing.Size(50, 20)
+        Me.lbl_Column.Text = "columns"
         '
         'lbl_Row
         '
+        Me.lbl_Row.Location = New System.Drawing.Point(280, 22)
         Me.lbl_Row.Name = "lbl_Row"
+        Me.lbl_Row.Size = New System.Drawing.Size(40, 20)
+        Me.lbl_Row.Text = "rows"
         '
         'nud_OffsetRow
         '
+        Me.nud_OffsetRow.Location = New System.Drawing.Point(322, 20)
         Me.nud_OffsetRow.Name = "nud_OffsetRow"
+        Me.nud_OffsetRow.Size = New System.Drawing.Size(45, 20)
         '
         'nud_OffsetCol
         '
+        Me.nud_OffsetCol.Location = New System.Drawing.Point(424, 20)
         Me.nud_OffsetCol.Name = "nud_OffsetCol"
+        Me.nud_OffsetCol.Size = New System.Drawing.Size(45, 20)
         '
         'ColorPickerButton1
         '
+        Me.ColorPickerButton1.Location = New System.Drawing.Point(480, 0)
         Me.ColorPickerButton1.Name = "ColorPickerButton1"
+        Me.ColorPickerButton1.Size = New System.Drawing.Size(30, 20)
         '
         'chk_EntireRow
         '
+        Me.chk_EntireRow.Location = New System.Drawing.Point(480, 22)
         Me.chk_EntireRow.Name = "chk_EntireRow"
+        Me.chk_EntireRow.Size = New System.Drawing.Size(90, 20)
+        Me.chk_EntireRow.Text = "Entire row"
         '
         'xl_SheetOutputSelect
         '
@@ -80,6 +102,7 @@ Partial Class xl_SheetOutputSelect
         Me.Controls.Add(Me.ColorPickerButton1)
         Me.Controls.Add(Me.chk_EntireRow)
         Me.Name = "xl_SheetOutputSelect"
+        Me.Size = New System.Drawing.Size(580, 44)
         CType(Me.nud_OffsetRow, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nud_OffsetCol, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

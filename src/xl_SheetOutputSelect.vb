@@ -196,6 +196,8 @@ Partial Public Class xl_SheetOutputSelect
         ' Add any initialization after the InitializeComponent() call.
 
         ColorPickerButton1.SelectedColorImageRectangle = New Rectangle(0, 3, 12, 12)
+        ' the columns of an Excel 2003 sheet, A to IV
+        cbTree_Column.ExcelMaxColumns = 256
 
 
     End Sub
@@ -203,7 +205,26 @@ Partial Public Class xl_SheetOutputSelect
     Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
     End Sub
 
+    ''' <summary>
+    ''' Loads what was saved under the control's name, or the designer's defaults when nothing was,
+    ''' and shows it; from here on each change is saved.
+    ''' </summary>
     Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        Settings_Load_Culprit = True
+        GetSetSetting = New Settings_xl_SheetOutputSelect With {.SettingsKey = Me.Name}
+        If GetSetSetting._ColumnSelectedText Is Nothing Then
+            GetSetSetting.initializeME(mColorPickerColor_Default,
+                                       If(msColumnSelectedValue_Default > 0, ColumnNumberToLetter_xl(msColumnSelectedValue_Default - 1), ""),
+                                       msColumnSelectedValue_Default, msOffsetChecked_Default, msOffsetRowValue_Default,
+                                       msOffSetColValue_Default, mbEntireRow_Default)
+        End If
+        cbTree_Column.a_ColumnSelectedValue = GetSetSetting._ColumnSelectedValue
+        chk_Offset.Checked = GetSetSetting._OffsetChecked
+        nud_OffsetRow.Value = GetSetSetting._OffsetRowValue
+        nud_OffsetCol.Value = GetSetSetting._OffsetColValue
+        ColorPickerButton1.SelectedColor = GetSetSetting._ColorPicked
+        chk_EntireRow.Checked = GetSetSetting._EntireRowChecked
+        Settings_Load_Culprit = False
     End Sub
 
 #End Region 'New
@@ -211,21 +232,40 @@ Partial Public Class xl_SheetOutputSelect
 #Region " Edit "
 
     Private Sub Changed_cbTree_SelectedIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTree_Column.SelectionChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._ColumnSelectedText = cbTree_Column.a_ColumnSelectedText
+        GetSetSetting._ColumnSelectedValue = cbTree_Column.a_ColumnSelectedValue
+        GetSetSetting.Save()
     End Sub
 
     Private Sub chk_Offset_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Offset.CheckedChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._OffsetChecked = chk_Offset.Checked
+        GetSetSetting.Save()
     End Sub
 
     Private Sub nud_OffsetRow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetRow.ValueChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._OffsetRowValue = nud_OffsetRow.Value
+        GetSetSetting.Save()
     End Sub
 
     Private Sub nud_OffsetCol_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetCol.ValueChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._OffsetColValue = nud_OffsetCol.Value
+        GetSetSetting.Save()
     End Sub
 
     Private Sub ColorPickerButton1_SelectedColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColorPickerButton1.SelectedColorChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._ColorPicked = ColorPickerButton1.SelectedColor
+        GetSetSetting.Save()
     End Sub
 
     Private Sub chk_EntireRow_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_EntireRow.CheckedChanged
+        If Settings_Load_Culprit Then Exit Sub
+        GetSetSetting._EntireRowChecked = chk_EntireRow.Checked
+        GetSetSetting.Save()
     End Sub
 
 #End Region 'Edit

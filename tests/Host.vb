@@ -18,6 +18,9 @@ Public Class Host
         For i As Integer = 0 To cells.Length - 1
             Sheet.Cells(i + 1, 1).Value = cells(i)
         Next
+        ' results go to the next column unless a test chooses otherwise
+        SettingsTests.ResetOutputSelect("Xl_SheetOutputSelect_Ping_Summary")
+        SettingsTests.ResetOutputSelect("Xl_SheetOutputSelect_Lookup_EitherResultInCell")
         lorriTo.mideriaExcelApp1class1.AddinRegister(GetType(lorriTo.mideriaExcelApp1class1))
         Addin = CType(AddinExpress.MSO.ADXAddinModule.CreateAddin("IP Tools for Excel"), lorriTo.mideriaExcelApp1class1)
         Addin.OnConnection(App)
