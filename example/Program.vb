@@ -51,6 +51,8 @@ Public Class HostForm
         Me.app = app
         Text = "Example host"
         Size = New Size(1260, 560)
+        StartPosition = FormStartPosition.Manual
+        Location = Point.Empty
         For c = 0 To grid.ColumnCount - 1
             grid.Columns(c).HeaderText = ChrW(65 + c)
             grid.Columns(c).Width = If(c = 0, 140, 260)

@@ -318,7 +318,7 @@ Public Class CommandQueue : Implements IDisposable
             Case enum_RequestType.launch_rdp : launch_rdp(request)
           End Select
         Catch ex As Exception
-          If Not stopping Then ReportLine(request, request.srcCellData & ": " & ex.Message)
+          If Not stopping Then ReportLine(request.srcCellData & ": " & ex.Message)
         Finally
           myMutexProcessCommand.ReleaseMutex()
         End Try
@@ -501,10 +501,11 @@ Public Class CommandQueue : Implements IDisposable
                                   request.m_PercentSuccess, request.m_minTime, request.m_maxTime, request.m_average,
                                   If(request.pUserGaveUp, ", gave up after " & setGiveupOnTimeoutsValue & " timeouts", ""))
         End If
-        ReportResult(request, summary, "Xl_SheetOutputSelect_Ping_Summary")
+        ReportResult(request, summary, "Xl_SheetOutputSelect_Ping_Summary", summary)
       Case enum_ReportType.NsLookup_OneNslookupDone
-        ReportResult(request, If(request.lookup_ResultError, request.srcCellData & ": error: " & request.lookup_ResultErrorMessage,
-                                 request.pResultHostNameLookup), "Xl_SheetOutputSelect_Lookup_EitherResultInCell")
+        Dim lookup As String = If(request.lookup_ResultError, request.srcCellData & ": error: " & request.lookup_ResultErrorMessage,
+                                  request.pResultHostNameLookup)
+        ReportResult(request, lookup, "Xl_SheetOutputSelect_Lookup_EitherResultInCell", request.srcCellData & " -> " & lookup)
       Case enum_ReportType.RemoveComments
         cell.ClearComments()
       Case enum_ReportType.RemoveShading
@@ -519,18 +520,18 @@ Public Class CommandQueue : Implements IDisposable
   End Sub
   ''' <summary>
   ''' Writes a result beside the request's cell, in the place the named output select gives, and
-  ''' shows it in the add-in's results display.
+  ''' shows its line in the add-in's results display.
   ''' </summary>
-  Private Sub ReportResult(ByVal request As ActionRequestElements, ByVal text As String, ByVal outputSelect As String)
+  Private Sub ReportResult(ByVal request As ActionRequestElements, ByVal text As String, ByVal outputSelect As String, ByVal line As String)
     Dim addin As mideriaExcelApp1class1 = mideriaExcelApp1class1.CurrentInstance
     If addin Is Nothing Then Return
     If request.RangeOfInterest IsNot Nothing Then
       addin.clsCTNWcmdQueue_enQueue_ForOutput(request.theSheetReference, addin.resolve_output_cell(request.RangeOfInterest, outputSelect),
                                               enum_ReportType.ToWKSheet, text)
     End If
-    ReportLine(request, text)
+    ReportLine(line)
   End Sub
-  Private Sub ReportLine(ByVal request As ActionRequestElements, ByVal text As String)
+  Private Sub ReportLine(ByVal text As String)
     Dim addin As mideriaExcelApp1class1 = mideriaExcelApp1class1.CurrentInstance
     If addin IsNot Nothing AndAlso addin.primaryForm IsNot Nothing Then addin.primaryForm.SETTEXT_txt_ResultsDisplay(text)
   End Sub

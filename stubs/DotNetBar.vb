@@ -385,7 +385,7 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits TrackBar
     End Class
 
-    ''' <summary>A drop-down list of tree nodes; closing the list raises PopupClose.</summary>
+    ''' <summary>A drop-down list of tree nodes; the user's choice raises PopupClose.</summary>
     Public Class ComboTree
         Inherits ComboBox
         Public Event PopupClose As CancelEventHandler
@@ -406,11 +406,11 @@ Namespace DevComponents.DotNetBar.Controls
                 SelectedItem = value
             End Set
         End Property
-        Protected Overrides Sub OnDropDownClosed(e As EventArgs)
-            MyBase.OnDropDownClosed(e)
+        Protected Overrides Sub OnSelectionChangeCommitted(e As EventArgs)
+            MyBase.OnSelectionChangeCommitted(e)
             ClosePopup()
         End Sub
-        ''' <summary>Raises PopupClose, as closing the list does.</summary>
+        ''' <summary>Raises PopupClose, as the user's choice from the list does.</summary>
         Public Sub ClosePopup()
             RaiseEvent PopupClose(Me, New CancelEventArgs())
         End Sub
