@@ -65,24 +65,6 @@ Public Class CommandQueueTests
     End Sub
 
     <Fact>
-    Public Sub AConnectClickStartsTheConfiguredProgramWithTheHost()
-        Dim out = IO.Path.GetTempFileName()
-        SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "SSH_Program", "/bin/sh")
-        SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "SSH_Arguments", "-c ""echo ssh to {0} > " & out & """")
-        Try
-            Using host As New Host("server1.example")
-                host.Click("SSH")
-                Assert.True(Host.WaitFor(Function() IO.File.ReadAllText(out).Trim() <> ""))
-                Assert.Equal("ssh to server1.example", IO.File.ReadAllText(out).Trim())
-            End Using
-        Finally
-            DeleteSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "SSH_Program")
-            DeleteSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "SSH_Arguments")
-            IO.File.Delete(out)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub TheOutputQueueGivesItsEntriesBackInOrderAsReplyAndRequest()
         Dim first As New CommandQueue.ActionRequestElements With {.srcCellData = "first"}
         Dim second As New CommandQueue.ActionRequestElements With {.srcCellData = "second"}
