@@ -153,8 +153,9 @@ Public Class Settings_xl_SheetOutputSelect
 
         ' An existing stored value is read into the variable when it is good; otherwise the
         ' variable's value is stored.
-        If ExistingIsGood AndAlso Me(settingNAME) IsNot Nothing Then
-            settingVariable = Me(settingNAME)
+        Dim existing As Object = Me(settingNAME)
+        If ExistingIsGood AndAlso Not Me.PropertyValues(settingNAME).UsingDefaultValue Then
+            settingVariable = existing
         Else
             Me(settingNAME) = settingVariable
         End If

@@ -34,7 +34,6 @@ Public Class frmIPsort
         ' The handlers that call create_IP use this object, so they must only run after Load.
         Me.m_IP_FUNCTIONS = New class_MIDERIA_IP_FUNCTIONS(ExcelApp)
         Me._generalUse = New class_MIDERIA_GeneralUse
-        Me.m_Worksheet = myBaseRng.Worksheet
         Me.dg_Order.Items.AddRange("Ascending", "Descending")
         Me.GroupPanel1.Visible = True
         AddHandler Me.chk_HeaderRow_cnt.ValueChanged, AddressOf chk_HeaderRow_cnt_ValueChanged

@@ -540,10 +540,8 @@ Partial Public Class mideriaExcelApp1class1
     ''' Enables or disables the add-in's command bar controls.
     ''' </summary>
     Public Sub ribbonEnableGUI(ByVal enable As Boolean)
-        For Each bar As ADXCommandBar In CommandBars()
-            For Each control As ADXCommandBarControl In bar.Controls
-                control.Enabled = enable
-            Next
+        For Each control As ADXCommandBarControl In ipte_MenuBar_2003.Controls
+            control.Enabled = enable
         Next
     End Sub
 

@@ -193,7 +193,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property UsedRange As Global.Microsoft.Office.Interop.Excel.Range
             Get
                 SyncLock cellsByPosition
-                    Dim used = cellsByPosition.Where(Function(p) p.Value.Value IsNot Nothing AndAlso CStr(p.Value.Value.ToString()) <> "").Select(Function(p) p.Key).ToList()
+                    Dim used = cellsByPosition.Where(Function(p) p.Value.Value IsNot Nothing AndAlso p.Value.Value.ToString() <> "").Select(Function(p) p.Key).ToList()
                     If used.Count = 0 Then Return New Global.Microsoft.Office.Interop.Excel.Range(Me, 1, 1, 1, 1)
                     Return New Global.Microsoft.Office.Interop.Excel.Range(Me, CInt(used.Min(Function(k) k \ 100000)), CInt(used.Min(Function(k) k Mod 100000)),
                                      CInt(used.Max(Function(k) k \ 100000)), CInt(used.Max(Function(k) k Mod 100000)))

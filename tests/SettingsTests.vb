@@ -44,6 +44,29 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AddGetMySettingAddsASettingPerKeyAndReadsAStoredOneWhenAsked()
+        Dim stored = "AddGet_" & Guid.NewGuid().ToString("N"), other = "AddGet_" & Guid.NewGuid().ToString("N")
+        Try
+            Dim value As Object = 42
+            Dim first As New Settings_xl_SheetOutputSelect With {.SettingsKey = stored}
+            first.AddGetMySetting("extra", value)
+            first.Save()
+            Dim readBack As Object = 7
+            Call New Settings_xl_SheetOutputSelect With {.SettingsKey = stored}.AddGetMySetting("extra", readBack, True, True)
+            Assert.Equal(42, CInt(readBack))
+            Dim notStored As Object = 7
+            Call New Settings_xl_SheetOutputSelect With {.SettingsKey = other}.AddGetMySetting("extra", notStored, True, True)
+            Assert.Equal(7, CInt(notStored))
+            Dim notAdded As Object = 7
+            Dim without As New Settings_xl_SheetOutputSelect With {.SettingsKey = stored}
+            without.AddGetMySetting("missing", notAdded, False)
+            Assert.Null(without.Properties("missing"))
+        Finally
+            DeleteSetting("cpm_garnolor", "lorriTo.Settings_xl_SheetOutputSelect." & stored)
+        End Try
+    End Sub
+
 End Class
 
 Public Class OptionsFormTests
