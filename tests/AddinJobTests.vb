@@ -68,21 +68,43 @@ Public Class AddinJobTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub TheRdpContextItemStartsTheRdpProgramWithTheHost()
+    ''' <summary>
+    ''' Stores /bin/sh for each kind of program, adding "KIND host" to a file; gives the file's lines
+    ''' once count of them are there, after the clicks.
+    ''' </summary>
+    Private Shared Function Started(kinds As String(), count As Integer, clicks As Action) As String()
         Dim out = IO.Path.GetTempFileName()
-        SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "RDP_Program", "/bin/sh")
-        SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, "RDP_Arguments", "-c ""echo {0} > " & out & """")
+        For Each kind In kinds
+            SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, kind & "_Program", "/bin/sh")
+            SaveSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, kind & "_Arguments", "-c ""echo " & kind & " {0} >> " & out & """")
+        Next
         Try
-            Using host As New Host("desk1.example")
-                host.Click("Connect (RDP)")
-                Assert.True(Host.WaitFor(Function() IO.File.ReadAllText(out).Trim() <> ""))
-                Assert.Equal("desk1.example", IO.File.ReadAllText(out).Trim())
-            End Using
+            clicks()
+            Host.WaitFor(Function() IO.File.ReadAllLines(out).Length >= count)
+            Return IO.File.ReadAllLines(out).OrderBy(Function(l) l).ToArray()
         Finally
             DeleteSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION)
             IO.File.Delete(out)
         End Try
+    End Function
+
+    <Fact>
+    Public Sub TheRdpContextItemStartsTheRdpProgramWithTheHost()
+        Using host As New Host("desk1.example")
+            Assert.Equal({"RDP desk1.example"}, Started({"RDP"}, 1, Sub() host.Click("Connect (RDP)")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PingContinuousAndTracertStartTheirProgramsForEachSelectedHost()
+        Using host As New Host("h1.example", "h2.example")
+            host.Sheet.Range("A1:A2").Select()
+            Dim lines = Started({"PING", "TRACERT"}, 4, Sub()
+                                                          host.Click("Ping continuous")
+                                                          host.Click("Tracert")
+                                                      End Sub)
+            Assert.Equal({"PING h1.example", "PING h2.example", "TRACERT h1.example", "TRACERT h2.example"}, lines)
+        End Using
     End Sub
 
 End Class
