@@ -58,7 +58,7 @@ Public Class frmIPsort
         Me.m_IP_FUNCTIONS.create_IP(dg_1, tmp)
     End Sub
 
-    Private Sub dg_1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dg_1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg_1.CellContentClick
 
     End Sub
 
@@ -82,7 +82,7 @@ Public Class frmIPsort
 
     End Function
 
-    Private Sub dg_1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub dg_1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dg_1.EditingControlShowing
 
     End Sub
     Private Sub cbo_Level_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -99,7 +99,7 @@ Public Class frmIPsort
         Me.m_GridRowDeleted = 1 + Me.m_GridRowDeleted
 
     End Sub
-    Private Sub dg_1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dg_1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg_1.SelectionChanged
 
     End Sub
 

@@ -41,6 +41,23 @@ Public Class AddinJobTests
             host.CloseNextDialog(Of frmSplash1)()
             host.Click("Get license")
             Assert.Equal("Get license", host.Text("C3"))
+            host.Addin.ERROR_sheet_writer(New InvalidOperationException("no such site"))
+            Assert.StartsWith("*ERROR: Macro:", host.Text("C3"))
+            Assert.Contains("no such site", host.Text("C3"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheFirstClickWritesThePingAndLookupSettingsOnce()
+        Dim file = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IP Tools for Excel", "settings.txt")
+        IO.File.Delete(file)
+        Using host As New Host("localhost")
+            host.Addin.primaryForm.sliderPing.Value = 7
+            host.Click("Insert demo sheet")
+            Assert.Equal({"pingSettingsOldStyle=7", "lookupEveryHoursOldStyle=0", "lookupEveryHours=0"}, IO.File.ReadAllLines(file))
+            IO.File.Delete(file)
+            host.Click("Insert demo sheet")
+            Assert.False(IO.File.Exists(file))
         End Using
     End Sub
 
