@@ -341,14 +341,14 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Interior As Interior
+        Public ReadOnly Property Interior As CellColor
             Get
-                Return New Interior(Me)
+                Return New CellColor(Me, False)
             End Get
         End Property
-        Public ReadOnly Property Font As Font
+        Public ReadOnly Property Font As CellColor
             Get
-                Return New Font(Me)
+                Return New CellColor(Me, True)
             End Get
         End Property
         Public ReadOnly Property Comment As Comment
@@ -420,50 +420,42 @@ Namespace Microsoft.Office.Interop.Excel
         Public Const xlAutomatic As Integer = -4105
     End Module
 
-    ''' <summary>A cell's shading: Nothing (xlNone) or an OLE colour.</summary>
-    Public Class Interior
+    ''' <summary>
+    ''' A cell's shading (Interior) or font colour (Font): an OLE colour, or none (xlNone for the
+    ''' shading, xlAutomatic for the font).
+    ''' </summary>
+    Public Class CellColor
         Private ReadOnly rng As Range
-        Friend Sub New(rng As Range)
+        Private ReadOnly isFont As Boolean
+        Friend Sub New(rng As Range, isFont As Boolean)
             Me.rng = rng
+            Me.isFont = isFont
+        End Sub
+        Private ReadOnly Property NoColor As Integer
+            Get
+                Return If(isFont, xlAutomatic, xlNone)
+            End Get
+        End Property
+        Private Function Stored(d As CellData) As Object
+            Return If(isFont, d.FontColor, d.InteriorColor)
+        End Function
+        Private Sub Store(d As CellData, v As Object)
+            If isFont Then d.FontColor = v Else d.InteriorColor = v
         End Sub
         Public Property Color As Object
             Get
-                Return rng.Read(Function(d) If(d.InteriorColor, CObj(16777215)))
+                Return rng.Read(Function(d) If(Stored(d), CObj(If(isFont, 0, 16777215))))
             End Get
             Set(v As Object)
-                rng.ForEachCell(Sub(d) d.InteriorColor = v)
+                rng.ForEachCell(Sub(d) Store(d, v))
             End Set
         End Property
         Public Property ColorIndex As Object
             Get
-                Return rng.Read(Function(d) If(d.InteriorColor Is Nothing, CObj(xlNone), CObj(1)))
+                Return rng.Read(Function(d) If(Stored(d) Is Nothing, CObj(NoColor), CObj(1)))
             End Get
             Set(v As Object)
-                If CInt(v) = xlNone Then rng.ForEachCell(Sub(d) d.InteriorColor = Nothing)
-            End Set
-        End Property
-    End Class
-
-    ''' <summary>A cell's font colour: Nothing (automatic) or an OLE colour.</summary>
-    Public Class Font
-        Private ReadOnly rng As Range
-        Friend Sub New(rng As Range)
-            Me.rng = rng
-        End Sub
-        Public Property Color As Object
-            Get
-                Return rng.Read(Function(d) If(d.FontColor, CObj(0)))
-            End Get
-            Set(v As Object)
-                rng.ForEachCell(Sub(d) d.FontColor = v)
-            End Set
-        End Property
-        Public Property ColorIndex As Object
-            Get
-                Return rng.Read(Function(d) If(d.FontColor Is Nothing, CObj(xlAutomatic), CObj(1)))
-            End Get
-            Set(v As Object)
-                If CInt(v) = xlAutomatic Then rng.ForEachCell(Sub(d) d.FontColor = Nothing)
+                If CInt(v) = NoColor Then rng.ForEachCell(Sub(d) Store(d, Nothing))
             End Set
         End Property
     End Class
