@@ -3,7 +3,8 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>
 ''' The host: fills an in-memory workbook from the CSV file on the command line, registers and
-''' creates the add-in by its ProgId, connects it, and shows the sheet and the add-in's command bars.
+''' creates the add-in by its ProgId, shows the sheet and the add-in's command bars, and connects the
+''' add-in once its window is up.
 ''' </summary>
 Public Module Program
 
@@ -26,8 +27,10 @@ Public Module Program
         lorriTo.mideriaExcelApp1class1.AddinRegister(GetType(lorriTo.mideriaExcelApp1class1))
         Dim addin = ADXAddinModule.CreateAddin("IP Tools for Excel")
         Dim window As New HostForm(app, addin)
-        addin.OnConnection(app)
-        sheet.Range("A1").Select()
+        AddHandler window.Shown, Sub()
+                                     addin.OnConnection(app)
+                                     sheet.Range("A1").Select()
+                                 End Sub
         Application.Run(window)
         addin.OnDisconnection()
     End Sub

@@ -514,7 +514,7 @@ Public Class CommandQueue : Implements IDisposable
         cell.Font.ColorIndex = Microsoft.Office.Interop.Excel.Constants.xlAutomatic
       Case enum_ReportType.TrimClean
         If TypeOf cell.Value Is String Then
-          cell.Value = Trim(New String(CStr(cell.Value).Where(Function(c) AscW(c) >= 32).ToArray()))
+          cell.Value = String.Join(" ", New String(CStr(cell.Value).Where(Function(c) AscW(c) >= 32).ToArray()).Split({" "c}, StringSplitOptions.RemoveEmptyEntries))
         End If
     End Select
   End Sub

@@ -5,7 +5,7 @@ Public Class AddinJobTests
 
     <Fact>
     Public Sub TheSheetActionsChangeOnlyTheSelectedCells()
-        Using host As New Host(" a" & vbTab & "b ", "c" & Chr(7) & " ", " d ")
+        Using host As New Host(" a" & vbTab & "b ", "  c" & Chr(7) & "   e  ", " d ")
             For Each cell As Excel.Range In host.Sheet.Range("A1:A3").Cells
                 cell.AddComment("note")
                 cell.Interior.Color = 255
@@ -22,7 +22,7 @@ Public Class AddinJobTests
                 Assert.Equal(Excel.xlAutomatic, CInt(cell.Font.ColorIndex))
             Next
             Assert.Equal("ab", host.Text("A1"))
-            Assert.Equal("c", host.Text("A2"))
+            Assert.Equal("c e", host.Text("A2"))
             Dim untouched = host.Sheet.Range("A3")
             Assert.Equal("note", untouched.Comment.Text())
             Assert.Equal(255, CInt(untouched.Interior.Color))
