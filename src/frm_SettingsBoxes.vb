@@ -457,7 +457,7 @@ Partial Public Class frm_SettingsBoxes
     Private Sub frm_SettingsBoxes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         _isLoading = True
         ShowPingSettings()
-        For Each program As System.Windows.Forms.ComboBox In {cbo_SettingsOptions_SSH_Settings_Program, cbo_SettingsOptions_TELNET_Settings_Program, cbo_SettingsOptions_RDP_Settings_Program}
+        For Each program As System.Windows.Forms.ComboBox In Programs()
             program.Text = GetSetting(CommandQueue.C_SETTINGS_APP, CommandQueue.C_SETTINGS_SECTION, ProgramKind(program) & "_Program", "")
         Next
         For Each mode As System.Windows.Forms.CheckBox In LaunchModes()
@@ -469,6 +469,10 @@ Partial Public Class frm_SettingsBoxes
     '   SSH, TELNET or RDP, from the control's name
     Private Shared Function ProgramKind(ByVal control As System.Windows.Forms.Control) As String
         Return control.Name.Split("_"c)(2)
+    End Function
+
+    Private Function Programs() As System.Windows.Forms.ComboBox()
+        Return {cbo_SettingsOptions_SSH_Settings_Program, cbo_SettingsOptions_TELNET_Settings_Program, cbo_SettingsOptions_RDP_Settings_Program}
     End Function
 
     Private Function LaunchModes() As System.Windows.Forms.CheckBox()
@@ -564,11 +568,7 @@ Partial Public Class frm_SettingsBoxes
         btn_SettingsOptions_SSH_Settings_dlgFile.Click, btn_SettingsOptions_TELNET_Settings_dlgFile.Click,
         btn_SettingsOptions_RDP_Settings_dlgFile.Click
         If OpenFileDialog1.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
-        Select Case ProgramKind(sender)
-            Case "SSH" : cbo_SettingsOptions_SSH_Settings_Program.Text = OpenFileDialog1.FileName
-            Case "TELNET" : cbo_SettingsOptions_TELNET_Settings_Program.Text = OpenFileDialog1.FileName
-            Case "RDP" : cbo_SettingsOptions_RDP_Settings_Program.Text = OpenFileDialog1.FileName
-        End Select
+        Programs().First(Function(program) ProgramKind(program) = ProgramKind(sender)).Text = OpenFileDialog1.FileName
     End Sub
 
     '   one launch mode of a program is checked; it is stored where CommandQueue's launches read it
