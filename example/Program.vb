@@ -59,6 +59,7 @@ Public Class HostForm
         For c = 0 To grid.ColumnCount - 1
             grid.Columns(c).HeaderText = ChrW(65 + c)
             grid.Columns(c).Width = If(c = 0, 140, 260)
+            grid.Columns(c).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         For r = 0 To grid.RowCount - 1
             grid.Rows(r).HeaderCell.Value = (r + 1).ToString()
