@@ -106,13 +106,14 @@ Partial Public Class xl_ColumnPickerCombo
             Case 24 : Return "X"
             Case 25 : Return "Y"
             Case 26 : Return "Z"
+            Case Is < 1 : Return ""
             Case Else
                 Dim iAlpha As Integer
                 Dim iRemainder As Integer
                 iAlpha = Int((icol - 1) / 26)
                 iRemainder = icol - (iAlpha * 26)
                 If iAlpha > 0 Then
-                    Return Chr(iAlpha + 64) & Chr(iRemainder + 64)
+                    Return ColumnNumberToLetter_xl(iAlpha) & Chr(iRemainder + 64)
                 Else
                     Return Chr(iRemainder + 64)
                 End If

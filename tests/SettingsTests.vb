@@ -34,6 +34,7 @@ Public Class SettingsTests
                 Dim picker = CType(second.Controls("cbTree_Column"), xl_ColumnPickerCombo)
                 Assert.Equal("D", picker.a_ColumnSelectedText)
                 Assert.Equal(4, picker.a_ColumnSelectedValue)
+                Assert.Equal({"", "IV", "ZZ", "AAA"}, {0, 256, 702, 703}.Select(AddressOf xl_ColumnPickerCombo.ColumnNumberToLetter_xl))
                 Assert.True(CType(second.Controls("chk_Offset"), CheckBox).Checked)
                 Assert.Equal(2, CType(second.Controls("nud_OffsetRow"), IntegerInput).Value)
                 Assert.Equal(-1, CType(second.Controls("nud_OffsetCol"), IntegerInput).Value)
