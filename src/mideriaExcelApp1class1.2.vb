@@ -25,7 +25,13 @@ Partial Public Class mideriaExcelApp1class1
         ' Every error gets the same macro text. The vbCrLf and vbNewLine pairs put a blank line
         ' before and after e.Message, so the exception text sits in its own paragraph inside the
         ' cell.
-        mideriaWorksheet.targetMACROWkscell_SetText((netWWW_CMDline & "*ERROR: Macro: ErrorHandlerForMACROS: This Macro function wan't able to work with the data in that cell." & vbCrLf & vbNewLine & e.Message & vbCrLf & vbNewLine))
+        Dim text As String = (netWWW_CMDline & "*ERROR: Macro: ErrorHandlerForMACROS: This Macro function wan't able to work with the data in that cell." & vbCrLf & vbNewLine & e.Message & vbCrLf & vbNewLine)
+        ' A given sheet and cell take the text; without them it goes to the active cell.
+        If Sheet <> "" AndAlso cellREF <> "" Then
+            mideriaWorksheet.targetACell_SetText(appLInk_xl.Worksheets(Sheet), cellREF, text)
+        Else
+            mideriaWorksheet.targetMACROWkscell_SetText(text)
+        End If
 
     End Function            '   Function ERROR_sheet_writer()
 
