@@ -55,7 +55,7 @@ Partial Public Class mideriaExcelApp1class1
     Friend WithEvents xl_rbon_tb1_mnu_sheet_tools_action As AddinExpress.MSO.ADXRibbonMenu
     Private components As System.ComponentModel.Container
 
-    Private Sub ReleaseResources()
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.xl_menubar_btn_ping = NewMenuButton("Ping", Popup_APPLICATION_POPUP_REQUEST_TYPES.ping)
         Me.xl_menubar_btn_ping_continuous = NewMenuButton("Ping continuous", Popup_APPLICATION_POPUP_REQUEST_TYPES.ping_continuous)
@@ -84,7 +84,7 @@ Partial Public Class mideriaExcelApp1class1
             Me.xl_menubar_btn_tracert, Me.xl_menubar_btn_SortIP, Me.xl_menubar_btn_Connect, Me.xl_menubar_btn_Options,
             Me.xl_menubar_btn_trim_clean_dialog, Me.xl_menubar_btn_sheet_insert_demo, Me.xl_menubar_btn_Actions, Me.xl_menubar_btn_GetLicense})
         Me.mnu_Context_Column_connect_mnu_rdp = New AddinExpress.MSO.ADXCommandBarButton(Me.components) With {.Caption = "Connect (RDP)"}
-        AddHandler Me.mnu_Context_Column_connect_mnu_rdp.Click, AddressOf HandleExcelEvent02
+        AddHandler Me.mnu_Context_Column_connect_mnu_rdp.Click, AddressOf mnu_Context_Column_connect_mnu_rdp_Click
         Me.mnu_Context_Column_setoptionsCmd = NewMenuButton("Set options", Popup_APPLICATION_POPUP_REQUEST_TYPES.Options)
         Dim contextColumn As New AddinExpress.MSO.ADXCommandBar(Me.components) With {.CommandBarName = "Column", .Temporary = True}
         contextColumn.Controls.AddRange({Me.mnu_Context_Column_connect_mnu_rdp, Me.mnu_Context_Column_setoptionsCmd})
@@ -158,8 +158,8 @@ Partial Public Class mideriaExcelApp1class1
     Public Sub New()
         MyBase.New()
         'This call is required by the ADX Add-in Designer.
-        ReleaseResources()
-        'Please add any initialization code after the ReleaseResources() call
+        InitializeComponent()
+        'Please add any initialization code after the InitializeComponent() call
     End Sub
 
     ''' <summary>
@@ -190,7 +190,7 @@ Partial Public Class mideriaExcelApp1class1
     ''' Context-menu handler; the connection kind is fixed to RDP here rather than taken from the
     ''' clicked control.
     ''' </summary>
-    Private Sub HandleExcelEvent02(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnu_Context_Column_connect_mnu_rdp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         connect_to(connect_type.rdp)
     End Sub
 
@@ -382,7 +382,7 @@ Partial Public Class mideriaExcelApp1class1
     Friend WithEvents TheQueue As lorriTo.CommandQueue
     Friend WithEvents primaryForm As lorriTo.MainForm
     Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
-    Friend Event ApplicationStateChanged As IAddinEventSink
+    Friend Event ApplicationStateChanged As EventHandler
 
     Friend Shared Function GetDefaultValue() As String
         Return ""
@@ -473,8 +473,3 @@ End Class
 '----------------------------------------------------------------------
 ' End of IP Tools for Excel
 '----------------------------------------------------------------------
-
-''' <summary>
-''' Raised as ApplicationStateChanged when the add-in's state changes.
-''' </summary>
-Public Delegate Sub IAddinEventSink(ByVal sender As Object, ByVal e As System.EventArgs)
