@@ -97,7 +97,7 @@ Public Class CommandQueue : Implements IDisposable
   ''' <summary>
   ''' Same parameter list as reportFromWorkerThread, so that method can handle ProcessReportType.
   ''' </summary>
-  Delegate Sub CommandHandler(ByVal crap As ActionRequestElements, ByVal ReqID As Object, ByVal reportType As enum_ReportType)
+  Delegate Sub CommandHandler(ByVal request As ActionRequestElements, ByVal ReqID As Object, ByVal reportType As enum_ReportType)
   ''' <summary>
   ''' Shared across all instances, like the other Shared fields here.
   ''' </summary>
@@ -179,8 +179,8 @@ Public Class CommandQueue : Implements IDisposable
     Get
       Return setGiveupOnTimeouts
     End Get
-    Set(FeedIT As Boolean)
-      setGiveupOnTimeouts = FeedIT
+    Set(value As Boolean)
+      setGiveupOnTimeouts = value
     End Set
   End Property
   ''' <summary>
@@ -258,8 +258,8 @@ Public Class CommandQueue : Implements IDisposable
     End Set
   End Property
   Public WriteOnly Property setProcessCommandStart As Boolean
-    Set(FeedIT As Boolean)
-      If FeedIT Then
+    Set(value As Boolean)
+      If value Then
         manEvt_ProcessCommandStart.Set()
       Else
         manEvt_ProcessCommandStart.Reset()
@@ -490,7 +490,7 @@ Public Class CommandQueue : Implements IDisposable
     Dim cell As Microsoft.Office.Interop.Excel.Range = request.RangeOfInterest
     Select Case reportType
       Case enum_ReportType.Ping_OnePingDone
-        theClsCMDQueue.GetInstance.enQueue_MideriaTheKewlGavelVer02_THEONLYWAY(New Object() {reqID, request})
+        theClsCMDQueue.GetInstance.enQueue(New Object() {reqID, request})
       Case enum_ReportType.Ping_SummaryEnd
         Dim summary As String
         If request.pResultError Then
@@ -577,14 +577,14 @@ Public Class theClsCMDQueue
   ''' Queues {PingReply, request}; a node that starts with the request itself (a line for the sheet)
   ''' is queued as {Nothing, request}.
   ''' </summary>
-  Public Sub enQueue_MideriaTheKewlGavelVer02_THEONLYWAY(ByVal que_node As Object())
+  Public Sub enQueue(ByVal que_node As Object())
     Dim port As Object() = que_node
     If TypeOf que_node(0) Is CommandQueue.ActionRequestElements Then port = New Object() {Nothing, que_node(0)}
     SyncLock items
       items.Enqueue(New CommandQueue.mideria_q_node_InteropBundle With {.mideria_q_node_InteropBundle_PortValue = port})
     End SyncLock
   End Sub
-  Public Shared Function DeQueue_MideriaTheKewlGavelVer02_THEONLYWAY() As CommandQueue.mideria_q_node_InteropBundle
+  Public Shared Function DeQueue() As CommandQueue.mideria_q_node_InteropBundle
     SyncLock items
       Return items.Dequeue()
     End SyncLock

@@ -138,7 +138,7 @@ Partial Public Class mideriaExcelApp1class1
         '       if we're here with a wildcard, this wildcard was dissected FROM the request
 
         '   dispatch the request
-        dispatchProcessWHEN_former_was_a_ThingNow_is_a_doIt_with(what_requested, wildCard)
+        dispatchRequest(what_requested, wildCard)
 
     End Sub                 ' ApplicationMenuSelectionClick
     '------------------------------------------------------------------------
@@ -251,7 +251,7 @@ Partial Public Class mideriaExcelApp1class1
         '   --------------------------------------------------------------------------------------
 
         '   ship it off to the cmdQ
-        theClsCMDQueue.GetInstance.enQueue_MideriaTheKewlGavelVer02_THEONLYWAY(que_node)
+        theClsCMDQueue.GetInstance.enQueue(que_node)
 
     End Sub             '   clsCTNWcmdQueue_enQueue_ForOutput
 
@@ -273,7 +273,7 @@ Partial Public Class mideriaExcelApp1class1
 
         '   -----------------------------------------
         '   DEQ IN HERE
-        Dim theT As CommandQueue.mideria_q_node_InteropBundle = theClsCMDQueue.DeQueue_MideriaTheKewlGavelVer02_THEONLYWAY
+        Dim theT As CommandQueue.mideria_q_node_InteropBundle = theClsCMDQueue.DeQueue
 
         ' The bundle's port value must be an array with the PingReply at index 0 and the request
         ' elements at index 1.
@@ -299,7 +299,7 @@ Partial Public Class mideriaExcelApp1class1
                      CommandQueue.enum_RequestType.Ping,
                      CommandQueue.enum_RequestType.MINI_PING
 
-                RecordPingFailure(args, IPAddress)
+                RecordOutput(args, IPAddress)
 
         End Select
 
@@ -358,7 +358,7 @@ Partial Public Class mideriaExcelApp1class1
 
     '---------------------------------------------------------------------------------------------------------------------
     '   mini ping
-    Private Sub RecordPingFailure(ByRef args As CommandQueue.ActionRequestElements,
+    Private Sub RecordOutput(ByRef args As CommandQueue.ActionRequestElements,
                        ByRef IPAddress As System.Net.NetworkInformation.PingReply)
 
         If IPAddress IsNot Nothing Then
@@ -372,7 +372,7 @@ Partial Public Class mideriaExcelApp1class1
             MsgBox(args.ExtendedParms)
         End If
 
-    End Sub         '   RecordPingFailure()
+    End Sub         '   RecordOutput()
 
     '---------------------------------------------------------------------------------------------------------------------
     '       begin with the style using THE MAIN [wks] CELL (tool02WorksheetBeginingCell_H) as the write start marker for all sites
@@ -595,7 +595,7 @@ Partial Public Class mideriaExcelApp1class1
         Next
     End Function
 
-    Public Sub dispatchProcessWHEN_former_was_a_ThingNow_is_a_doIt_with(ByVal what_requested As Integer, ByVal wildCard As String)
+    Public Sub dispatchRequest(ByVal what_requested As Integer, ByVal wildCard As String)
         Select Case what_requested
             Case Popup_APPLICATION_POPUP_REQUEST_TYPES.ping
                 getWorksheetSelectedData_Cell_Addr(CommandQueue.enum_RequestType.Ping)

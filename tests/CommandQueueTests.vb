@@ -68,11 +68,11 @@ Public Class CommandQueueTests
     Public Sub TheOutputQueueGivesItsEntriesBackInOrderAsReplyAndRequest()
         Dim first As New CommandQueue.ActionRequestElements With {.srcCellData = "first"}
         Dim second As New CommandQueue.ActionRequestElements With {.srcCellData = "second"}
-        theClsCMDQueue.GetInstance.enQueue_MideriaTheKewlGavelVer02_THEONLYWAY(New Object() {Nothing, first})
-        theClsCMDQueue.GetInstance.enQueue_MideriaTheKewlGavelVer02_THEONLYWAY(New Object() {second, Nothing, CommandQueue.enum_ReportType.ToWKSheet, "x"})
+        theClsCMDQueue.GetInstance.enQueue(New Object() {Nothing, first})
+        theClsCMDQueue.GetInstance.enQueue(New Object() {second, Nothing, CommandQueue.enum_ReportType.ToWKSheet, "x"})
         Assert.Equal(2, theClsCMDQueue.Count)
-        Dim a = theClsCMDQueue.DeQueue_MideriaTheKewlGavelVer02_THEONLYWAY().mideria_q_node_InteropBundle_PortValue
-        Dim b = theClsCMDQueue.DeQueue_MideriaTheKewlGavelVer02_THEONLYWAY().mideria_q_node_InteropBundle_PortValue
+        Dim a = theClsCMDQueue.DeQueue().mideria_q_node_InteropBundle_PortValue
+        Dim b = theClsCMDQueue.DeQueue().mideria_q_node_InteropBundle_PortValue
         Assert.Equal("first", CType(a(1), CommandQueue.ActionRequestElements).srcCellData)
         Assert.Null(b(0))
         Assert.Equal("second", CType(b(1), CommandQueue.ActionRequestElements).srcCellData)
