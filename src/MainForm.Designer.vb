@@ -27,9 +27,9 @@ Partial Class MainForm
         Me.components = New System.ComponentModel.Container()
         Me.RibbonControl1 = New DevComponents.DotNetBar.RibbonControl()
         Me.chk_appl_AlwaysOnTop = New DevComponents.DotNetBar.CheckBoxItem()
-        Me.ToolstripExcelApp3_StartMiniPingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ButtonExcelApp1_Select_Cell = New DevComponents.DotNetBar.ButtonX()
-        Me.ButtonExcelApp1_Select_Range = New DevComponents.DotNetBar.ButtonX()
+        Me.StartMiniPingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.btn_Select_Cell = New DevComponents.DotNetBar.ButtonX()
+        Me.btn_Select_Range = New DevComponents.DotNetBar.ButtonX()
         Me.sliderPing = New DevComponents.DotNetBar.Controls.Slider()
         Me.btn_lbl_TaskWaitingCount = New DevComponents.DotNetBar.ButtonX()
         Me.btn_lbl_ProcessingResults = New DevComponents.DotNetBar.ButtonX()
@@ -49,7 +49,7 @@ Partial Class MainForm
         'RibbonControl1
         '
         Me.RibbonControl1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.RibbonControl1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chk_appl_AlwaysOnTop, Me.ToolstripExcelApp3_StartMiniPingsToolStripMenuItem})
+        Me.RibbonControl1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.chk_appl_AlwaysOnTop, Me.StartMiniPingsToolStripMenuItem})
         Me.RibbonControl1.Name = "RibbonControl1"
         Me.RibbonControl1.Size = New System.Drawing.Size(632, 26)
         '
@@ -58,22 +58,22 @@ Partial Class MainForm
         Me.chk_appl_AlwaysOnTop.Name = "chk_appl_AlwaysOnTop"
         Me.chk_appl_AlwaysOnTop.Text = "Always on top"
         '
-        'ToolstripExcelApp3_StartMiniPingsToolStripMenuItem
+        'StartMiniPingsToolStripMenuItem
         '
-        Me.ToolstripExcelApp3_StartMiniPingsToolStripMenuItem.Name = "ToolstripExcelApp3_StartMiniPingsToolStripMenuItem"
-        Me.ToolstripExcelApp3_StartMiniPingsToolStripMenuItem.Text = "Start Mini Pings"
+        Me.StartMiniPingsToolStripMenuItem.Name = "StartMiniPingsToolStripMenuItem"
+        Me.StartMiniPingsToolStripMenuItem.Text = "Start Mini Pings"
         '
-        'ButtonExcelApp1_Select_Cell
+        'btn_Select_Cell
         '
-        Me.ButtonExcelApp1_Select_Cell.Location = New System.Drawing.Point(8, 34)
-        Me.ButtonExcelApp1_Select_Cell.Name = "ButtonExcelApp1_Select_Cell"
-        Me.ButtonExcelApp1_Select_Cell.Size = New System.Drawing.Size(90, 24)
+        Me.btn_Select_Cell.Location = New System.Drawing.Point(8, 34)
+        Me.btn_Select_Cell.Name = "btn_Select_Cell"
+        Me.btn_Select_Cell.Size = New System.Drawing.Size(90, 24)
         '
-        'ButtonExcelApp1_Select_Range
+        'btn_Select_Range
         '
-        Me.ButtonExcelApp1_Select_Range.Location = New System.Drawing.Point(102, 34)
-        Me.ButtonExcelApp1_Select_Range.Name = "ButtonExcelApp1_Select_Range"
-        Me.ButtonExcelApp1_Select_Range.Size = New System.Drawing.Size(90, 24)
+        Me.btn_Select_Range.Location = New System.Drawing.Point(102, 34)
+        Me.btn_Select_Range.Name = "btn_Select_Range"
+        Me.btn_Select_Range.Size = New System.Drawing.Size(90, 24)
         '
         'sliderPing
         '
@@ -155,8 +155,8 @@ Partial Class MainForm
         Me.Controls.Add(Me.btn_lbl_ProcessingResults)
         Me.Controls.Add(Me.btn_lbl_TaskWaitingCount)
         Me.Controls.Add(Me.sliderPing)
-        Me.Controls.Add(Me.ButtonExcelApp1_Select_Range)
-        Me.Controls.Add(Me.ButtonExcelApp1_Select_Cell)
+        Me.Controls.Add(Me.btn_Select_Range)
+        Me.Controls.Add(Me.btn_Select_Cell)
         Me.Controls.Add(Me.RibbonControl1)
         Me.Name = "MainForm"
         Me.Text = "IP Tools for Excel"
@@ -244,8 +244,8 @@ Partial Class MainForm
     Friend WithEvents tree_settings_Node2_AppSettings_global_Settings As DevComponents.AdvTree.Node
     Friend WithEvents tree_settings_panelBackground As DevComponents.DotNetBar.PanelEx
     Friend WithEvents lbl_position As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ButtonExcelApp1_Select_Cell As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents ButtonExcelApp1_Select_Range As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_Select_Cell As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_Select_Range As DevComponents.DotNetBar.ButtonX
     Friend WithEvents sliderPing As DevComponents.DotNetBar.Controls.Slider
-    Friend WithEvents ToolstripExcelApp3_StartMiniPingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StartMiniPingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

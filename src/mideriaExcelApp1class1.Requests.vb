@@ -104,7 +104,7 @@ Partial Public Class mideriaExcelApp1class1
 
         ' The menu text is copied after the ribbon is enabled, so the menu item shows the same
         ' start or stop label as the ribbon.
-        _FORM_IPTOOLSFOREXCEL.ToolstripExcelApp3_StartMiniPingsToolStripMenuItem.Text = mideriaExcel1.ribbonStartStop_MiniPingsText
+        _FORM_IPTOOLSFOREXCEL.StartMiniPingsToolStripMenuItem.Text = mideriaExcel1.ribbonStartStop_MiniPingsText
 
         '   enque a request to read the ping from the friendly settings
         If mideriaExcel1.run_once_on_start = 0 Then
@@ -174,8 +174,8 @@ Partial Public Class mideriaExcelApp1class1
     Public Function getWorksheetSelectedData_Cell_Addr(ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
 
         '   grab the master list from the current sheet:
-        _ARRAY_IP_Site_pReSeT = _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Tag & ":" & _
-                        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Tag
+        _ARRAY_IP_Site_pReSeT = _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag & ":" & _
+                        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag
 
         ' The preset is the cell button's Tag, then a colon, then the range button's Tag. For
         ' example "A1" and "B10" give "A1:B10". An unset Tag adds nothing, which leaves a bare
@@ -511,10 +511,10 @@ Partial Public Class mideriaExcelApp1class1
 
     '   keep the form's select-cell and select-range buttons on the selection's first and last cells
     Private Sub appLInk_xl_SheetSelectionChange(ByVal Sh As Object, ByVal Target As Excel.Range)
-        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Tag = Target.Item(1, 1).Address(False, False)
-        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Tag = Target.Item(Target.Rows.Count, Target.Columns.Count).Address(False, False)
-        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Text = _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Cell.Tag
-        _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Text = _FORM_IPTOOLSFOREXCEL.ButtonExcelApp1_Select_Range.Tag
+        _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag = Target.Item(1, 1).Address(False, False)
+        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag = Target.Item(Target.Rows.Count, Target.Columns.Count).Address(False, False)
+        _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Text = _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag
+        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Text = _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag
     End Sub
 
     ''' <summary>

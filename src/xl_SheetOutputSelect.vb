@@ -15,7 +15,7 @@ Partial Public Class xl_SheetOutputSelect
     ''' </remarks>
     Private GetSetSetting As Settings_xl_SheetOutputSelect
 
-    Private Settings_Load_Culprit As Boolean = True
+    Private Settings_Loading As Boolean = True
 
 #End Region 'Private Member Variables
 
@@ -210,7 +210,7 @@ Partial Public Class xl_SheetOutputSelect
     ''' and shows it; from here on each change is saved.
     ''' </summary>
     Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
-        Settings_Load_Culprit = True
+        Settings_Loading = True
         GetSetSetting = New Settings_xl_SheetOutputSelect With {.SettingsKey = Me.Name}
         If GetSetSetting._ColumnSelectedText Is Nothing Then
             GetSetSetting.initializeME(mColorPickerColor_Default,
@@ -224,7 +224,7 @@ Partial Public Class xl_SheetOutputSelect
         nud_OffsetCol.Value = GetSetSetting._OffsetColValue
         ColorPickerButton1.SelectedColor = GetSetSetting._ColorPicked
         chk_EntireRow.Checked = GetSetSetting._EntireRowChecked
-        Settings_Load_Culprit = False
+        Settings_Loading = False
     End Sub
 
 #End Region 'New
@@ -232,38 +232,38 @@ Partial Public Class xl_SheetOutputSelect
 #Region " Edit "
 
     Private Sub Changed_cbTree_SelectedIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTree_Column.SelectionChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._ColumnSelectedText = cbTree_Column.a_ColumnSelectedText
         GetSetSetting._ColumnSelectedValue = cbTree_Column.a_ColumnSelectedValue
         GetSetSetting.Save()
     End Sub
 
     Private Sub chk_Offset_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Offset.CheckedChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._OffsetChecked = chk_Offset.Checked
         GetSetSetting.Save()
     End Sub
 
     Private Sub nud_OffsetRow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetRow.ValueChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._OffsetRowValue = nud_OffsetRow.Value
         GetSetSetting.Save()
     End Sub
 
     Private Sub nud_OffsetCol_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetCol.ValueChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._OffsetColValue = nud_OffsetCol.Value
         GetSetSetting.Save()
     End Sub
 
     Private Sub ColorPickerButton1_SelectedColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColorPickerButton1.SelectedColorChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._ColorPicked = ColorPickerButton1.SelectedColor
         GetSetSetting.Save()
     End Sub
 
     Private Sub chk_EntireRow_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_EntireRow.CheckedChanged
-        If Settings_Load_Culprit Then Exit Sub
+        If Settings_Loading Then Exit Sub
         GetSetSetting._EntireRowChecked = chk_EntireRow.Checked
         GetSetSetting.Save()
     End Sub

@@ -11,7 +11,7 @@ Public Class StartTests
                           "Insert demo sheet", "Actions", "Get license"}, captions)
             Assert.NotNull(host.Addin.TheQueue)
             Assert.True(host.Addin.primaryForm.Visible)
-            Assert.Equal("A1", host.Addin.primaryForm.ButtonExcelApp1_Select_Cell.Tag)
+            Assert.Equal("A1", host.Addin.primaryForm.btn_Select_Cell.Tag)
         End Using
     End Sub
 
