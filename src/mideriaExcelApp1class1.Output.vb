@@ -44,8 +44,8 @@ Partial Public Class mideriaExcelApp1class1
     '------------------------------------------------------------------------
     Public Sub SHOW_OUTPUT_DIALOG(ByVal wildCard As String)
 
-        If wildCard <> "" Then _FORM_IPTOOLSFOREXCEL.SETTEXT_txt_ResultsDisplay(wildCard)
-        _FORM_IPTOOLSFOREXCEL.Show()
+        If wildCard <> "" Then primaryForm.SETTEXT_txt_ResultsDisplay(wildCard)
+        primaryForm.Show()
 
     End Sub                 '   SHOW_OUTPUT_DIALOG
 #End Region

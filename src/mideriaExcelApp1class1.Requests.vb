@@ -69,7 +69,7 @@ Partial Public Class mideriaExcelApp1class1
     Public Sub FirstRun_on_AnyButton_Setup()
 
         '   the formfield is named lookupEveryHours and is in HOURS, so one knows...
-        lookupEveryHours = TimeSpan.FromTicks(lastRunEstSpan).TotalHours
+        primaryForm.lookupEveryHours = TimeSpan.FromTicks(lastRunEstSpan).TotalHours
 
         '   test the fields huh:
         Diagnostics.Debug.Assert(Not appLInk_xl Is Nothing)
@@ -100,17 +100,17 @@ Partial Public Class mideriaExcelApp1class1
 
         bubbleUpRibbonChange_when_doing_list_sheet_of_maint()
 
-        mideriaExcel1.ribbonEnableGUI(True)
+        ribbonEnableGUI(True)
 
         ' The menu text is copied after the ribbon is enabled, so the menu item shows the same
         ' start or stop label as the ribbon.
-        _FORM_IPTOOLSFOREXCEL.StartMiniPingsToolStripMenuItem.Text = mideriaExcel1.ribbonStartStop_MiniPingsText
+        primaryForm.StartMiniPingsToolStripMenuItem.Text = ribbonStartStop_MiniPingsText
 
         '   enque a request to read the ping from the friendly settings
-        If mideriaExcel1.run_once_on_start = 0 Then
+        If run_once_on_start = 0 Then
             ' Settings are requested only while run_once_on_start is 0, and "ALL" asks for every
             ' setting at once.
-            mideriaExcel1.ribbon_Do_settings("ALL")
+            ribbon_Do_settings("ALL")
         End If
 
     End Sub         '   Public Sub FirstRun_on_AnyButton_Setup()
@@ -174,8 +174,8 @@ Partial Public Class mideriaExcelApp1class1
     Public Function getWorksheetSelectedData_Cell_Addr(ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
 
         '   grab the master list from the current sheet:
-        _ARRAY_IP_Site_pReSeT = _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag & ":" & _
-                        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag
+        _ARRAY_IP_Site_pReSeT = primaryForm.btn_Select_Cell.Tag & ":" & _
+                        primaryForm.btn_Select_Range.Tag
 
         ' The preset is the cell button's Tag, then a colon, then the range button's Tag. For
         ' example "A1" and "B10" give "A1:B10". An unset Tag adds nothing, which leaves a bare
@@ -190,14 +190,14 @@ Partial Public Class mideriaExcelApp1class1
     Public Sub getPingSettingsUpdate()
         ' Each setting is written as one key=value line. For example, a slider value of 5 gives
         ' "pingSettingsOldStyle=5".
-        _sw_local_ONLY.WriteLine("pingSettingsOldStyle=" & _FORM_IPTOOLSFOREXCEL.sliderPing.Value)
+        _sw_local_ONLY.WriteLine("pingSettingsOldStyle=" & primaryForm.sliderPing.Value)
     End Sub '   getPingSettingsUpdate
 
     Public Sub getLookupSettingsUpdate()
-        _sw_local_ONLY.WriteLine("lookupEveryHoursOldStyle=" & _FORM_IPTOOLSFOREXCEL.lookupEveryHours)
+        _sw_local_ONLY.WriteLine("lookupEveryHoursOldStyle=" & primaryForm.lookupEveryHours)
         ' The same hours value goes out under both the old key and the new key, so a reader of
         ' either key gets it.
-        _sw_local_ONLY.WriteLine("lookupEveryHours=" & _FORM_IPTOOLSFOREXCEL.lookupEveryHours)
+        _sw_local_ONLY.WriteLine("lookupEveryHours=" & primaryForm.lookupEveryHours)
     End Sub
 
     '   the request node holds:
@@ -462,36 +462,6 @@ Partial Public Class mideriaExcelApp1class1
     Friend Const C_IP_ADDR_STATUS As Integer = 2
 
     ''' <summary>
-    ''' The add-in module itself.
-    ''' </summary>
-    Friend ReadOnly Property mideriaExcel1 As mideriaExcelApp1class1
-        Get
-            Return Me
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' The add-in's window of tasks and results.
-    ''' </summary>
-    Friend ReadOnly Property _FORM_IPTOOLSFOREXCEL As MainForm
-        Get
-            Return primaryForm
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' The form field lookupEveryHours, in hours.
-    ''' </summary>
-    Friend Property lookupEveryHours As Double
-        Get
-            Return _FORM_IPTOOLSFOREXCEL.lookupEveryHours
-        End Get
-        Set(ByVal value As Double)
-            _FORM_IPTOOLSFOREXCEL.lookupEveryHours = value
-        End Set
-    End Property
-
-    ''' <summary>
     ''' The maintenance (licence) dialog.
     ''' </summary>
     Friend ReadOnly Property _frmIPTEMaint As frmSplash1
@@ -511,10 +481,10 @@ Partial Public Class mideriaExcelApp1class1
 
     '   keep the form's select-cell and select-range buttons on the selection's first and last cells
     Private Sub appLInk_xl_SheetSelectionChange(ByVal Sh As Object, ByVal Target As Excel.Range)
-        _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag = Target.Item(1, 1).Address(False, False)
-        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag = Target.Item(Target.Rows.Count, Target.Columns.Count).Address(False, False)
-        _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Text = _FORM_IPTOOLSFOREXCEL.btn_Select_Cell.Tag
-        _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Text = _FORM_IPTOOLSFOREXCEL.btn_Select_Range.Tag
+        primaryForm.btn_Select_Cell.Tag = Target.Item(1, 1).Address(False, False)
+        primaryForm.btn_Select_Range.Tag = Target.Item(Target.Rows.Count, Target.Columns.Count).Address(False, False)
+        primaryForm.btn_Select_Cell.Text = primaryForm.btn_Select_Cell.Tag
+        primaryForm.btn_Select_Range.Text = primaryForm.btn_Select_Range.Tag
     End Sub
 
     ''' <summary>
