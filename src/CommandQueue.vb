@@ -339,7 +339,7 @@ Public Class CommandQueue : Implements IDisposable
     RaiseEvent ProcessReportType(request, request.RequestThreadID, reportType)
   End Sub
   ''' <summary>
-  ''' Values run 0 to 7 in declaration order. The delegate above can use this type before its
+  ''' Values run 0 to 11 in declaration order. The delegate above can use this type before its
   ''' declaration because Visual Basic allows forward references within a class.
   ''' </summary>
   Public Enum enum_ReportType

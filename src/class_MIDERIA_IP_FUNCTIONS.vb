@@ -54,7 +54,7 @@ Public Class class_MIDERIA_IP_FUNCTIONS
     ''' to the caller instead.
     ''' </summary>
     Public Function DNS_ClearCache() As Boolean
-        Return CBool(DnsFlushResolverCache())
+        Return DnsFlushResolverCache()
     End Function
     Public Function GetThisHostIP_Addresses() As ipHostInformation
 

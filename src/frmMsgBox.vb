@@ -43,7 +43,7 @@ Public Class frmMsgBox
     End Sub
     Public Sub doColor()
         ' Same gray (223, 223, 223) the designer sets at load.
-        Me.BackColor = DirectCast(System.Drawing.Color.FromArgb(223, 223, 223), System.Drawing.Color)
+        Me.BackColor = System.Drawing.Color.FromArgb(223, 223, 223)
     End Sub
     Private Sub AdvRibbonForm1_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
 

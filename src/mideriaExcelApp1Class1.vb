@@ -406,8 +406,6 @@ Partial Public Class mideriaExcelApp1class1
 
     Public Sub Load_FirstAfterInstallation()
 
-        Const ClassName As String = "mainmodule"
-
         ' The message box is modal and holds Excel's interface until the user answers.
         MsgBox("I'll have questions later, if you click cancel on this one I will not bother you again, but you will still see my icon", MsgBoxStyle.OkCancel, 1)
 
@@ -464,7 +462,6 @@ Partial Public Class mideriaExcelApp1class1
     ''' Reports every pair as ordered, whatever the two values are.
     ''' </summary>
     Public Shared Function AreIpAddressesOrdered(first As Integer, second As Integer) As Boolean
-        AreIpAddressesOrdered = True
         Return True
     End Function
 

@@ -229,8 +229,7 @@ Partial Public Class mideriaExcelApp1class1
         End Select
 
         '   marshall the args for the worker thread
-        que_node(0) = wks
-        ' Slot 0 is replaced below by the built request element, while slots 1 to 3 go to the
+        ' Slot 0 is set below to the built request element, while slots 1 to 3 go to the
         ' queue as they are set here.
         que_node(1) = rng
         que_node(2) = ActionRequestType
