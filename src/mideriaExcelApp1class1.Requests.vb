@@ -174,13 +174,13 @@ Partial Public Class mideriaExcelApp1class1
     Public Function getWorksheetSelectedData_Cell_Addr(ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
 
         '   grab the master list from the current sheet:
-        _ARRAY_IP_Site_pReSeT = primaryForm.btn_Select_Cell.Tag & ":" & _
+        _selectedRangeAddress = primaryForm.btn_Select_Cell.Tag & ":" & _
                         primaryForm.btn_Select_Range.Tag
 
-        ' The preset is the cell button's Tag, then a colon, then the range button's Tag. For
+        ' The address is the cell button's Tag, then a colon, then the range button's Tag. For
         ' example "A1" and "B10" give "A1:B10". An unset Tag adds nothing, which leaves a bare
         ' colon on that side.
-        Return copy_MANIFEST_sites_to_text_NOW(_ARRAY_IP_Site_pReSeT, theQueType)
+        Return queue_sites_of_range(_selectedRangeAddress, theQueType)
 
     End Function         ' getWorksheetSelectedData_Cell_Addr
 
@@ -450,7 +450,7 @@ Partial Public Class mideriaExcelApp1class1
     Friend xlSheetOfInterest1 As Excel.Worksheet
     '   how long the last lookup run took, in ticks
     Friend lastRunEstSpan As Long
-    Private _ARRAY_IP_Site_pReSeT As String
+    Private _selectedRangeAddress As String
     '   the writer of the local settings file, open only while ribbon_LI_with_wks_cell("ALL") writes it
     Private _sw_local_ONLY As IO.StreamWriter
     Friend run_once_on_start As Integer
@@ -547,7 +547,7 @@ Partial Public Class mideriaExcelApp1class1
     ''' Queues one request of theQueType for each non-empty cell of the range at cellRange on the
     ''' active sheet, with the queue's ping settings; False when nothing was queued.
     ''' </summary>
-    Public Function copy_MANIFEST_sites_to_text_NOW(ByVal cellRange As String, ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
+    Public Function queue_sites_of_range(ByVal cellRange As String, ByVal theQueType As CommandQueue.enum_RequestType) As Boolean
         Dim sheet As Excel.Worksheet = appLInk_xl.ActiveSheet
         For Each cell As Excel.Range In sheet.Range(cellRange).Cells
             If cell.Text <> "" Then
@@ -559,7 +559,7 @@ Partial Public Class mideriaExcelApp1class1
                 request.pPacket_Opts_DontFrag = TheQueue.ping_behavior_OptionDontFragment
                 request.pPacket_Buffer = TheQueue.ping_behavior_Buffer
                 TheQueue.Add(request)
-                copy_MANIFEST_sites_to_text_NOW = True
+                queue_sites_of_range = True
             End If
         Next
     End Function

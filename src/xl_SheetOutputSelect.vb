@@ -13,7 +13,7 @@ Partial Public Class xl_SheetOutputSelect
     '''  - My project -> sub folder settings Files
     '''  - app.config
     ''' </remarks>
-    Private GetSetSetting As Settings_xl_SheetOutputSelect
+    Private OutputSettings As Settings_xl_SheetOutputSelect
 
     Private Settings_Loading As Boolean = True
 
@@ -211,19 +211,19 @@ Partial Public Class xl_SheetOutputSelect
     ''' </summary>
     Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         Settings_Loading = True
-        GetSetSetting = New Settings_xl_SheetOutputSelect With {.SettingsKey = Me.Name}
-        If GetSetSetting._ColumnSelectedText Is Nothing Then
-            GetSetSetting.initializeME(mColorPickerColor_Default,
+        OutputSettings = New Settings_xl_SheetOutputSelect With {.SettingsKey = Me.Name}
+        If OutputSettings._ColumnSelectedText Is Nothing Then
+            OutputSettings.initializeME(mColorPickerColor_Default,
                                        If(msColumnSelectedValue_Default > 0, ColumnNumberToLetter_xl(msColumnSelectedValue_Default - 1), ""),
                                        msColumnSelectedValue_Default, msOffsetChecked_Default, msOffsetRowValue_Default,
                                        msOffSetColValue_Default, mbEntireRow_Default)
         End If
-        cbTree_Column.a_ColumnSelectedValue = GetSetSetting._ColumnSelectedValue
-        chk_Offset.Checked = GetSetSetting._OffsetChecked
-        nud_OffsetRow.Value = GetSetSetting._OffsetRowValue
-        nud_OffsetCol.Value = GetSetSetting._OffsetColValue
-        ColorPickerButton1.SelectedColor = GetSetSetting._ColorPicked
-        chk_EntireRow.Checked = GetSetSetting._EntireRowChecked
+        cbTree_Column.a_ColumnSelectedValue = OutputSettings._ColumnSelectedValue
+        chk_Offset.Checked = OutputSettings._OffsetChecked
+        nud_OffsetRow.Value = OutputSettings._OffsetRowValue
+        nud_OffsetCol.Value = OutputSettings._OffsetColValue
+        ColorPickerButton1.SelectedColor = OutputSettings._ColorPicked
+        chk_EntireRow.Checked = OutputSettings._EntireRowChecked
         Settings_Loading = False
     End Sub
 
@@ -233,39 +233,39 @@ Partial Public Class xl_SheetOutputSelect
 
     Private Sub Changed_cbTree_SelectedIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTree_Column.SelectionChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._ColumnSelectedText = cbTree_Column.a_ColumnSelectedText
-        GetSetSetting._ColumnSelectedValue = cbTree_Column.a_ColumnSelectedValue
-        GetSetSetting.Save()
+        OutputSettings._ColumnSelectedText = cbTree_Column.a_ColumnSelectedText
+        OutputSettings._ColumnSelectedValue = cbTree_Column.a_ColumnSelectedValue
+        OutputSettings.Save()
     End Sub
 
     Private Sub chk_Offset_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Offset.CheckedChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._OffsetChecked = chk_Offset.Checked
-        GetSetSetting.Save()
+        OutputSettings._OffsetChecked = chk_Offset.Checked
+        OutputSettings.Save()
     End Sub
 
     Private Sub nud_OffsetRow_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetRow.ValueChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._OffsetRowValue = nud_OffsetRow.Value
-        GetSetSetting.Save()
+        OutputSettings._OffsetRowValue = nud_OffsetRow.Value
+        OutputSettings.Save()
     End Sub
 
     Private Sub nud_OffsetCol_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_OffsetCol.ValueChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._OffsetColValue = nud_OffsetCol.Value
-        GetSetSetting.Save()
+        OutputSettings._OffsetColValue = nud_OffsetCol.Value
+        OutputSettings.Save()
     End Sub
 
     Private Sub ColorPickerButton1_SelectedColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColorPickerButton1.SelectedColorChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._ColorPicked = ColorPickerButton1.SelectedColor
-        GetSetSetting.Save()
+        OutputSettings._ColorPicked = ColorPickerButton1.SelectedColor
+        OutputSettings.Save()
     End Sub
 
     Private Sub chk_EntireRow_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_EntireRow.CheckedChanged
         If Settings_Loading Then Exit Sub
-        GetSetSetting._EntireRowChecked = chk_EntireRow.Checked
-        GetSetSetting.Save()
+        OutputSettings._EntireRowChecked = chk_EntireRow.Checked
+        OutputSettings.Save()
     End Sub
 
 #End Region 'Edit
