@@ -290,7 +290,7 @@ Partial Public Class mideriaExcelApp1class1
         Dim IPAddress As System.Net.NetworkInformation.PingReply = m_args(0)
         Dim args As CommandQueue.ActionRequestElements = m_args(1)
 
-        ' Only None, PingTheSite and MINI_PING requests are handed on. Any other type is dequeued
+        ' Only None, Ping and MINI_PING requests are handed on. Any other type is dequeued
         ' and dropped with nothing written.
         Select Case args.RequestType
 
